@@ -8,7 +8,7 @@ Partial Public Class frmInfopedia
     ''' lblNumber.Text must always hold an integer string, because CInt is called on it many times
     ''' below and a non-numeric value throws on the first call.
     ''' </summary>
-    Private Sub Timer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer.Tick
         ' The details button is enabled again on every tick, so it follows the selected category
         ' with no separate handler. It is enabled only for skills and monsters.
         If radSkills.Checked = True Or radMonsters.Checked = True Then

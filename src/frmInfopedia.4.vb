@@ -6,7 +6,7 @@ Partial Public Class frmInfopedia
     ''' in lblNumber. The second MessageBox.Show argument is the window caption, which serves as the
     ''' entry's name.
     ''' </summary>
-    Private Sub btnDetails_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub btnDetails_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnDetails.Click
         ' Skill and monster numbers are separate lists, so the same number picks a different entry
         ' in each block. For example, 2 is Stun here and Skeleton below.
         If radSkills.Checked = True Then

@@ -117,6 +117,19 @@ Partial Public Class frmMain
 
 	End Sub
 
+	''' <summary>
+	''' Builds a fresh map of the current floor the way NewFloor builds the next one, without
+	''' climbing, for a player whose floor has no way on.
+	''' </summary>
+	Private Sub mnuHelpReset_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuHelpReset.Click
+		BuildMap()
+		LoadMap()
+		lblSX.Text = ""
+		lblSY.Text = ""
+		UpdateUnitsMap()
+		LoadUnitsOnMap()
+	End Sub
+
 	Private Sub btnAttack_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAttack.Click
 
 		' The button caption is the attack state itself. Readying needs moves left, but cancelling

@@ -161,6 +161,179 @@ Partial Public Class frmMain
         MessageBox.Show("The game has been saved.", "Save...", MessageBoxButtons.OK)
     End Sub
 
+    ''' <summary>
+    ''' Reads a save back in the order mnuFileSave_Click writes it. The title's Load Game calls
+    ''' this from frmMain_Load too, so it does not use sender. A cancelled dialog loads nothing.
+    ''' </summary>
+    Private Sub mnuFileLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuFileLoad.Click
+        Dim intI As Integer, intJ As Integer
+
+        If OpenFileDialog.ShowDialog() <> DialogResult.OK Then Exit Sub
+        ' The next Save writes back to the file that was loaded.
+        strSave = OpenFileDialog.FileName
+
+        FileOpen(1, strSave, OpenMode.Input, OpenAccess.Read)
+        For intI = 1 To 100
+            For intJ = 1 To 100
+                Input(1, gintLevel(intI, intJ))
+            Next
+        Next
+        Input(1, gintFloor)
+        Input(1, gintX)
+        Input(1, gintY)
+        Input(1, gstrName)
+        Input(1, gstrSex)
+        Input(1, gstrRace)
+        Input(1, gintCLevel)
+        Input(1, gintExp)
+        Input(1, gintNextLevel)
+        Input(1, gintLife)
+        Input(1, gintMaxLifeMagic)
+        Input(1, gintMaxLife)
+        Input(1, gintMana)
+        Input(1, gintMaxManaMagic)
+        Input(1, gintMaxMana)
+        Input(1, gintStr)
+        Input(1, gintDex)
+        Input(1, gintVit)
+        Input(1, gintWis)
+        Input(1, gintCha)
+        Input(1, gintStrMagic)
+        Input(1, gintDexMagic)
+        Input(1, gintVitMagic)
+        Input(1, gintWisMagic)
+        Input(1, gintChaMagic)
+        For intI = 1 To 10
+            Input(1, gintStatus(intI))
+            Input(1, gintStatusNum(intI))
+        Next
+        Input(1, gstrWeapon)
+        Input(1, gintWMinDmg)
+        Input(1, gintWMaxDmg)
+        Input(1, gstrWType)
+        Input(1, gintWMagic)
+        For intI = 1 To 5
+            Input(1, gstrWModType(intI))
+            Input(1, gintWMod(intI))
+        Next
+        Input(1, gstrArmor)
+        Input(1, gintADef)
+        Input(1, gstrAType)
+        Input(1, gintAMagic)
+        For intI = 1 To 5
+            Input(1, gstrAModType(intI))
+            Input(1, gintAMod(intI))
+        Next
+        Input(1, gstrHelmet)
+        Input(1, gintHDef)
+        Input(1, gstrHType)
+        Input(1, gintHMagic)
+        For intI = 1 To 5
+            Input(1, gstrHModType(intI))
+            Input(1, gintHMod(intI))
+        Next
+        Input(1, gstrShield)
+        Input(1, gintSDef)
+        Input(1, gintSBlock)
+        Input(1, gstrSType)
+        Input(1, gintSMagic)
+        For intI = 1 To 5
+            Input(1, gstrSModType(intI))
+            Input(1, gintSMod(intI))
+        Next
+        For intI = 1 To 20
+            Input(1, gstrInventory(intI))
+            Input(1, gintItemCategory(intI))
+            Input(1, gstrItemType(intI))
+            Input(1, gintItemMagic(intI))
+            For intJ = 1 To 5
+                Input(1, gstrItemModType(intI, intJ))
+                Input(1, gintItemMod(intI, intJ))
+            Next
+        Next
+        Input(1, gintMoves)
+        Input(1, gintMovesMagic)
+        For intI = 1 To 32
+            Input(1, gintSkill(intI))
+        Next
+        Input(1, gintPlusSkills)
+        Input(1, gintMagicFind)
+        Input(1, gintMinDmg)
+        Input(1, gintMaxDmg)
+        Input(1, gintRange)
+        Input(1, gintDefense)
+        Input(1, gintBlock)
+        Input(1, gintFireRes)
+        Input(1, gintIceRes)
+        Input(1, gintLitRes)
+        Input(1, gintPoisRes)
+        Input(1, gintDmgRes)
+        For intI = 1 To 50
+            Input(1, gstrMonsterName(intI))
+            Input(1, gintMonsterLife(intI))
+            Input(1, gintMonsterMana(intI))
+            Input(1, gintMonsterExp(intI))
+            Input(1, gintMonsterDex(intI))
+            Input(1, gintMonsterMinDmg(intI))
+            Input(1, gintMonsterMaxDmg(intI))
+            Input(1, gintMonsterDef(intI))
+            Input(1, gintMonsterBlock(intI))
+            Input(1, gintMonsterRange(intI))
+            Input(1, gintMonsterAbs(intI))
+            Input(1, gintMonsterFire(intI))
+            Input(1, gintMonsterIce(intI))
+            Input(1, gintMonsterLit(intI))
+            Input(1, gintMonsterPois(intI))
+            Input(1, gintMonsterMoves(intI))
+            Input(1, gstrMonsterSkill(intI))
+            Input(1, gintMonsterSkillLvl(intI))
+            Input(1, gintMonsterDropPercent(intI))
+            Input(1, gstrMonsterDrop(intI))
+            Input(1, gintMonsterHostile(intI))
+            Input(1, gintMonsterX(intI))
+            Input(1, gintMonsterY(intI))
+            For intJ = 1 To 10
+                Input(1, gintMonsterStatus(intI, intJ))
+                Input(1, gintMonsterStatusNum(intI, intJ))
+            Next
+            Input(1, gstrMonsterWant(intI))
+            Input(1, gintMonsterMeet(intI))
+        Next
+        For intI = 1 To 11
+            For intJ = 1 To 11
+                Input(1, gintUsed(intI, intJ))
+                Input(1, gintUsedPic(intI, intJ))
+            Next
+        Next
+        Input(1, gintDifficulty)
+        Input(1, gintTurns)
+        FileClose(1)
+
+        ' The board is refreshed as after the state is replaced in mnuTranform_Click, and as
+        ' StartGame ends: item list, skill and attack state, messages and an unseen map.
+        cboItem.Items.Clear()
+        For intI = 1 To 20
+            If gstrInventory(intI) <> "" Then cboItem.Items.Add(gstrInventory(intI))
+        Next
+        intCycleItem = 0
+        intCycleSkill = 0
+        ActionButton(0)
+        LoadMap()
+        UpdateEquipStats()
+        UpdateStats()
+        UpdateUnitsMap()
+        LoadUnitsOnMap()
+        For Each lblM As Label In New Label() {lblM1, lblM2, lblM3, lblM4, lblM5, lblM6, lblM7, lblM8}
+            lblM.Text = ""
+            lblM.BackColor = Color.Silver
+        Next
+        For intI = 1 To 100
+            For intJ = 1 To 100
+                gintMapSeen(intI, intJ) = -1
+            Next
+        Next
+    End Sub
+
     Private Sub mnuHelpAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHelpAbout.Click
         Dim objNew As New frmAbout
         objNew.ShowDialog()
