@@ -93,7 +93,7 @@ Partial Public Class frmMain
             gintLitRes = 0
             gintPoisRes = 0
         End If
-        If gstrRace = "Tormentor" Then
+        If gstrRace = "Tormenter" Then
             gintMaxLife = 190
             gintMaxMana = 0
             gintMinDmg = 15

@@ -54,12 +54,12 @@ Partial Public Class frmMain
             Exit Sub
         End If
 
+        ' From here on every lookup uses a, so a must be a valid index into all the skill arrays.
+        intCycleSkill = a
+
         btnSkill.Text = gstrDataSkillName(intCycleSkill)
         btnAttack.Enabled = False
         mnuGameAttack.Enabled = False
-
-        ' From here on every lookup uses a, so a must be a valid index into all the skill arrays.
-        intCycleSkill = a
 
         ' & binds looser than + and *, so the effect value is computed first, as base plus
         ' per-level times level. For example, Dmg 10, DmgLvl 3 and level 4 give "Inflicts 22

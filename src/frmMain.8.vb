@@ -29,18 +29,19 @@ Partial Public Class frmMain
             ' with Str 15 gives 20 + 20 * 0.15 = 23.
             gintMinDmg = gintWMinDmg + gintWMinDmg * (gintStr / 100)
             gintMaxDmg = gintWMaxDmg + gintWMaxDmg * (gintStr / 100)
-            If btnShield.Enabled Then
+            If lblShield.Enabled Then
                 ' Dexterity scales the summed armour, helmet and shield defence by the same
                 ' percentage rule. Example: 10 + 5 + 5 = 20 with Dex 10 gives 20 + 2 = 22. The
-                ' Enabled state of btnShield decides whether shield defence counts.
+                ' Enabled state of lblShield (an unusable shield is disabled) decides whether
+                ' shield defence counts.
                 gintDefense = gintADef + gintHDef + gintSDef + (gintADef + gintHDef + gintSDef) * (gintDex / 100)
             End If
-            If btnShield.Enabled = False Then
+            If lblShield.Enabled = False Then
                 ' Without the shield, gintSDef is left out of the sum rather than zeroed, so its
                 ' stored value is still shown in the shield tooltip.
                 gintDefense = gintADef + gintHDef + (gintADef + gintHDef) * (gintDex / 100)
             End If
-            ' Block is copied from the shield unscaled. It is set whether or not btnShield is
+            ' Block is copied from the shield unscaled. It is set whether or not lblShield is
             ' enabled.
             gintBlock = gintSBlock
         End If
