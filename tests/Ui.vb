@@ -43,7 +43,7 @@ Public Module Ui
                                  End Sub)
         worker.SetApartmentState(ApartmentState.STA)
         worker.Start()
-        If Not worker.Join(120000) Then
+        If Not worker.Join(60000) Then
             worker.Abort()
             Throw New TimeoutException("Still open after: " & String.Join(" / ", Shown))
         End If
@@ -79,6 +79,8 @@ Public Module Ui
             Else
                 Press(f, Nothing)
             End If
+            ' The file dialogs show the same form again the next time.
+            Handled.Remove(f)
         Next
     End Sub
 
@@ -120,7 +122,12 @@ Public Module Ui
 
     ''' <summary>Calls one of the form's own routines, as the game calls it.</summary>
     Public Function CallSub(ByVal owner As Object, ByVal name As String, ByVal ParamArray args() As Object) As Object
-        Return owner.GetType().GetMethod(name, Every).Invoke(owner, args)
+        If TypeOf owner Is Type Then Return DirectCast(owner, Type).GetMethod(name, Every).Invoke(Nothing, args)
+        Dim t As Type = owner.GetType()
+        Do While t.GetMethod(name, Every Or BindingFlags.DeclaredOnly) Is Nothing
+            t = t.BaseType
+        Loop
+        Return t.GetMethod(name, Every Or BindingFlags.DeclaredOnly).Invoke(owner, args)
     End Function
 
     Public Function Text(ByVal owner As Object, ByVal name As String) As String
@@ -200,6 +207,22 @@ Public Module Ui
         SetItem(main, "gintLevel", 1, x, y)
         CallSub(main, "UpdateUnitsMap")
         CallSub(main, "LoadUnitsOnMap")
+    End Sub
+
+    ''' <summary>
+    ''' Answers the main form's open or save dialog: types the file name and presses its Open or
+    ''' Save button, or presses Cancel when file is Nothing.
+    ''' </summary>
+    Public Sub AnswerFile(ByVal main As frmMain, ByVal dialog As String, ByVal file As String)
+        Answer("DialogForm", Sub(f)
+                                 Dim owner As Object = Part(main, dialog)
+                                 If file Is Nothing Then
+                                     DirectCast(Part(owner, "cancelButton"), Button).PerformClick()
+                                 Else
+                                     DirectCast(Part(owner, "fileNameComboBox"), ComboBox).Text = file
+                                     CallSub(owner, "OnClickOpenSaveButton", Nothing, EventArgs.Empty)
+                                 End If
+                             End Sub)
     End Sub
 
     ''' <summary>Runs this test assembly in a process of its own for a scenario that ends with End.</summary>
