@@ -19,11 +19,12 @@ Public Module Scenarios
                            SetItem(main, "gintMonsterDef", 0, 1)
                            SetItem(main, "gintMonsterDex", 0, 1)
                            SetItem(main, "gintMonsterBlock", 0, 1)
+                           SetItem(main, "gintMonsterAbs", 0, 1)
                            Answer("frmWin", Sub(f)
                                                 Console.WriteLine("shown frmWin: " & Text(f, "lblText"))
                                                 Click(f, "btnOK")
                                             End Sub)
-                           Click(main, "btnAttack")
+                           Click(main, "mnuGameAttack")
                            Click(main, "btnUp")
                    End Select
                End Sub)
