@@ -126,6 +126,7 @@ Partial Public Class frmMain
 		LoadMap()
 		lblSX.Text = ""
 		lblSY.Text = ""
+		UpdateStats()
 		UpdateUnitsMap()
 		LoadUnitsOnMap()
 	End Sub
