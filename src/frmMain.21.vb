@@ -309,8 +309,8 @@ Partial Public Class frmMain
         Input(1, gintTurns)
         FileClose(1)
 
-        ' The board is refreshed as after the state is replaced in mnuTranform_Click, and as
-        ' StartGame ends: item list, skill and attack state, messages and an unseen map.
+        ' The board is refreshed as StartGame ends (item list, skill and attack state, messages,
+        ' an unseen map) and as after the state is replaced in mnuTranform_Click.
         cboItem.Items.Clear()
         For intI = 1 To 20
             If gstrInventory(intI) <> "" Then cboItem.Items.Add(gstrInventory(intI))
@@ -318,11 +318,6 @@ Partial Public Class frmMain
         intCycleItem = 0
         intCycleSkill = 0
         ActionButton(0)
-        LoadMap()
-        UpdateEquipStats()
-        UpdateStats()
-        UpdateUnitsMap()
-        LoadUnitsOnMap()
         For Each lblM As Label In New Label() {lblM1, lblM2, lblM3, lblM4, lblM5, lblM6, lblM7, lblM8}
             lblM.Text = ""
             lblM.BackColor = Color.Silver
@@ -332,6 +327,11 @@ Partial Public Class frmMain
                 gintMapSeen(intI, intJ) = -1
             Next
         Next
+        LoadMap()
+        UpdateEquipStats()
+        UpdateStats()
+        UpdateUnitsMap()
+        LoadUnitsOnMap()
     End Sub
 
     Private Sub mnuHelpAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHelpAbout.Click

@@ -359,6 +359,8 @@ Partial Public Class frmMain
 			Me.BackgroundImage = BackList.Images(3)
 		End If
 		
+		' What is drawn here has been seen, for the mini-map.
+		UpdateMiniMap()
 	End Sub
 
 	
