@@ -67,6 +67,8 @@ Public Class PlayTests
                 For turn As Integer = 1 To 80
                     If CStr(Item(main, "gstrInventory", 1)) <> "Amulet" Then Exit For
                     SetPart(main, "gintLife", 50)
+                    SetItem(main, "gintMonsterX", 50, 1)
+                    SetItem(main, "gintMonsterY", 49, 1)
                     Click(main, "btnEndTurn")
                 Next
                 Assert.Contains(Shown, Function(s) s.StartsWith("MessageBoxForm|Contact|Hermit: ") And s.Contains("Amulet"))

@@ -183,12 +183,17 @@ Public Module Ui
     End Function
 
     ''' <summary>
-    ''' Empties every monster slot, then puts the named monster from the data table at dx, dy from
-    ''' the hero, on open floor, with the given hostility (1 friend, 3 foe) and life.
+    ''' Puts the hero in the middle of the map, on open floor, empties every monster slot, then puts
+    ''' the named monster from the data table at dx, dy from the hero, with the given hostility (1
+    ''' friend, 3 foe) and life.
     ''' </summary>
     Public Sub OnlyMonster(ByVal main As frmMain, ByVal name As String, ByVal dx As Integer, ByVal dy As Integer, ByVal hostile As Integer, ByVal life As Integer)
-        Dim x As Integer = CInt(Part(main, "gintX")) + dx
-        Dim y As Integer = CInt(Part(main, "gintY")) + dy
+        SetPart(main, "gintX", 50)
+        SetPart(main, "gintY", 50)
+        SetItem(main, "gintLevel", 1, 50, 50)
+        CallSub(main, "LoadMap")
+        Dim x As Integer = 50 + dx
+        Dim y As Integer = 50 + dy
         Dim row As Integer = Array.IndexOf(DirectCast(Part(Data, "gstrDataMonsterName"), String()), name)
         For slot As Integer = 1 To 50
             SetItem(main, "gstrMonsterName", "", slot)
