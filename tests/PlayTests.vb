@@ -8,12 +8,6 @@ Public Class PlayTests
         SetItem(main, "gintLevel", code, CInt(Part(main, "gintX")) + dx, CInt(Part(main, "gintY")) + dy)
     End Sub
 
-    Private Shared Sub Unarmoured(ByVal main As frmMain)
-        For Each field As String In {"gintMonsterAbs", "gintMonsterDef", "gintMonsterDex", "gintMonsterBlock"}
-            SetItem(main, field, 0, 1)
-        Next
-    End Sub
-
     <Fact>
     Public Sub MoveByButtonAndKeyOpenAChestAndClimbTheStairs()
         Run(Sub()

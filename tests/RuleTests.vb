@@ -13,9 +13,7 @@ Public Class RuleTests
                 Dim main As frmMain = NewGame("Hit", "M", 1)
                 Assert.Equal("Damage 2-8", Text(main, "lblDmg"))
                 OnlyMonster(main, "Golem", 0, -1, 3, 100000)
-                For Each field As String In {"gintMonsterDef", "gintMonsterDex", "gintMonsterBlock"}
-                    SetItem(main, field, 0, 1)
-                Next
+                Unarmoured(main)
                 SetItem(main, "gintMonsterAbs", 1, 1)
                 Dim hits As New HashSet(Of Integer)
                 For blow As Integer = 1 To 60
@@ -47,9 +45,7 @@ Public Class RuleTests
                 SetPart(main, "gintExp", 70)
                 For Each expected As Integer In {1, 2}
                     OnlyMonster(main, "Giant Rat", 0, -1, 3, 1)
-                    For Each field As String In {"gintMonsterAbs", "gintMonsterDef", "gintMonsterDex", "gintMonsterBlock"}
-                        SetItem(main, field, 0, 1)
-                    Next
+                    Unarmoured(main)
                     If expected = 2 Then
                         Answer("frmLevelUp", Sub(f)
                                                  For point As Integer = 1 To 7

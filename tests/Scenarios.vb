@@ -16,10 +16,7 @@ Public Module Scenarios
                        Case "win"
                            Dim main As frmMain = NewGame()
                            OnlyMonster(main, "Dread Lord", 0, -1, 3, 1)
-                           SetItem(main, "gintMonsterDef", 0, 1)
-                           SetItem(main, "gintMonsterDex", 0, 1)
-                           SetItem(main, "gintMonsterBlock", 0, 1)
-                           SetItem(main, "gintMonsterAbs", 0, 1)
+                           Unarmoured(main)
                            Answer("frmWin", Sub(f)
                                                 Console.WriteLine("shown frmWin: " & Text(f, "lblText"))
                                                 Click(f, "btnOK")

@@ -230,6 +230,13 @@ Public Module Ui
                              End Sub)
     End Sub
 
+    ''' <summary>Leaves the monster in slot 1 no absorption, defence, dexterity or block, so blows land in full.</summary>
+    Public Sub Unarmoured(ByVal main As frmMain)
+        For Each field As String In {"gintMonsterAbs", "gintMonsterDef", "gintMonsterDex", "gintMonsterBlock"}
+            SetItem(main, field, 0, 1)
+        Next
+    End Sub
+
     ''' <summary>Runs this test assembly in a process of its own for a scenario that ends with End.</summary>
     Public Function Child(ByVal scenario As String) As String
         Dim info As New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "WindowsApplication3.Tests.exe") & """ " & scenario) With {.UseShellExecute = False, .RedirectStandardOutput = True}
