@@ -219,6 +219,8 @@ Public Module Ui
     ''' Save button, or presses Cancel when file is Nothing.
     ''' </summary>
     Public Sub AnswerFile(ByVal main As frmMain, ByVal dialog As String, ByVal file As String)
+        ' Opens it in the test's folder: Mono's dialog starts in its last folder, else $HOME/Desktop, and refuses one that is gone.
+        DirectCast(Part(main, dialog), FileDialog).InitialDirectory = Environment.CurrentDirectory
         Answer("DialogForm", Sub(f)
                                  Dim owner As Object = Part(main, dialog)
                                  If file Is Nothing Then
