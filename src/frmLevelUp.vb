@@ -124,6 +124,7 @@ Public Class frmLevelUp
             ' A prerequisite of "-" means there is none. Otherwise the skill is offered only if
             ' the player already has the named prerequisite above level 0.
             If gstrDataSkillReqSkill(x) <> "-" Then
+                z = 0
                 For y = 1 To 32
                     If gstrDataSkillReqSkill(x) = gstrDataSkillName(y) Then z = y
                 Next y

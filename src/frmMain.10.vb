@@ -69,6 +69,7 @@ Partial Public Class frmMain
 
         'show levelup form
         frmLevelUp.ShowDialog()
+        frmLevelUp.Dispose()
 
         'load stats
         FileOpen(1, strFilename, OpenMode.Input, OpenAccess.Read)

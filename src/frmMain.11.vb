@@ -89,7 +89,7 @@ Partial Public Class frmMain
                         If gintMonsterHostile(i) = 2 Then gintMonsterHostile(i) = 3
 
                         'Monster Damage
-                        dmg = CInt(Int(Rnd() * (gintMaxDmg - gintMinDmg) + gintMinDmg))
+                        dmg = CInt(Int(Rnd() * (gintMaxDmg - gintMinDmg + 1) + gintMinDmg))
                         ' The roll above gives gintMinDmg up to gintMaxDmg - 1, since Rnd never
                         ' reaches 1. Cripple is a percent cut: 20 damage with 25 gives 15.
                         If gintStatus(6) > 0 Then 'Crippled
@@ -355,15 +355,15 @@ Partial Public Class frmMain
                             'Splash Dmg
                             If gintDataSkillRadius(intCycleSkill) = 1 Then
                                 ' Only a radius of exactly 1 splashes: the 3x3 block around the
-                                ' target, leaving out the target's own tile. dmg is reduced in
-                                ' place, so each victim takes what is left after the target's and
-                                ' earlier victims' reductions. For example, 40 fire on a 50%
-                                ' target leaves 20, and a 50% neighbour then takes 10. The "All"
-                                ' type gets no reduction here.
+                                ' target, leaving out the target's own tile. dmg starts again from
+                                ' the skill's damage for each victim, so each takes only its own
+                                ' reduction. For example, 40 fire on a 50% neighbour gives 20. The
+                                ' "All" type gets no reduction here.
                                 For focusX = gintMonsterX(i) - 1 To gintMonsterX(i) + 1
                                     For focusY = gintMonsterY(i) - 1 To gintMonsterY(i) + 1
                                         For MLvl = 1 To 50
                                             If gintMonsterX(MLvl) = focusX And gintMonsterY(MLvl) = focusY And (focusX <> gintMonsterX(i) Or focusY <> gintMonsterY(i)) Then
+                                                dmg = CInt(gintDataSkillDmg(intCycleSkill) + gintDataSkillDmgLvl(intCycleSkill) * gintSkill(intCycleSkill))
                                                 If gstrDataSkillDmgType(intCycleSkill) = "Fire" Then
                                                     dmg = CInt(Int(dmg * ((100 - gintMonsterFire(MLvl)) / 100)))
                                                 End If
@@ -487,7 +487,7 @@ Partial Public Class frmMain
                         End If
 
                         'If monster is dead
-                        If gintMonsterLife(i) < 1 Then
+                        If gintMonsterLife(i) < 1 And gstrDataSkillName(intCycleSkill) <> "Teleport" Then
                             If gstrMonsterName(i) = "Dread Lord" Then
                                 winfrm.ShowDialog()
                                 End

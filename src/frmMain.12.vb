@@ -121,7 +121,7 @@ Partial Public Class frmMain
                     End If
 
                     ' Generate damage dealt.
-                    j = Int(Rnd() * (gintMaxDmg - gintMinDmg) + gintMinDmg)
+                    j = Int(Rnd() * (gintMaxDmg - gintMinDmg + 1) + gintMinDmg)
 
                     ' Apply weakness.
                     If gintStatus(6) > 0 Then
@@ -498,16 +498,16 @@ Partial Public Class frmMain
                     ' Area affect splash damage.
                         If gintDataSkillRadius(intCycleSkill) = 1 Then
                         ' Splash happens only when the radius is exactly 1. It covers the 3×3
-                        ' block around the target, minus the target's own square. j carries over
-                        ' from one creature to the next: each splashed creature starts from the
-                        ' value left after the previous reductions. "All" has no branch in this
-                        ' step.
+                        ' block around the target, minus the target's own square. j starts again
+                        ' from the skill's damage for each splashed creature. "All" has no branch
+                        ' in this step.
                         For x = gintMonsterX(n) - 1 To gintMonsterX(n) + 1
                             For y = gintMonsterY(n) - 1 To gintMonsterY(n) + 1
                                 For i = 1 To 50
                                     If gintMonsterX(i) = x Then
                                         If gintMonsterY(i) = y Then
                                             If x <> gintMonsterX(n) Or y <> gintMonsterY(n) Then
+                                        j = gintDataSkillDmg(intCycleSkill) + (gintDataSkillDmgLvl(intCycleSkill) * gintSkill(intCycleSkill))
 
                                         ' Apply vulneribility/weakness.
                                         If gstrDataSkillDmgType(intCycleSkill) = "Fire" Then
@@ -711,7 +711,7 @@ Partial Public Class frmMain
                     End If
 
                     ' Determine fatality.
-                    If gintMonsterLife(n) < 1 Then
+                    If gintMonsterLife(n) < 1 And gstrDataSkillName(intCycleSkill) <> "Teleport" Then
 
                     ' Win game.
                     If gstrMonsterName(n) = "Dread Lord" Then

@@ -95,9 +95,9 @@ Partial Public Class frmMain
 							If gintMonsterHostile(a) = 2 Then gstrMonsterWant(a) = ""
 							If gintMonsterHostile(a) = 2 Then gintMonsterHostile(a) = 3
 
-							' Rnd() is in [0, 1), so the roll runs from min to max - 1. For
-							' example, min 4 and max 10 gives 4 to 9.
-							PlayerRoll = Int(Rnd() * (gintMaxDmg - gintMinDmg) + gintMinDmg)
+							' Rnd() is in [0, 1), so the roll runs from min to max. For
+							' example, min 4 and max 10 gives 4 to 10.
+							PlayerRoll = Int(Rnd() * (gintMaxDmg - gintMinDmg + 1) + gintMinDmg)
 							' Assigning the Double result to an Integer rounds it. For example, 9
 							' with gintStatusNum(6) = 25 gives 6.75, stored as 7.
 							If gintStatus(6) > 0 Then PlayerRoll = PlayerRoll * ((100 - gintStatusNum(6)) / 100)
@@ -342,20 +342,15 @@ Partial Public Class frmMain
 													n = 1
 													Do
 
-														' Both coordinate checks must differ from the
-														' target's. Only the four diagonal neighbours take
-														' splash; the target and its orthogonal neighbours
-														' do not.
+														' All eight neighbours take splash; the target's own
+														' square is left out.
 														If gintMonsterX(n) = SplashX And gintMonsterY(n) = SplashY Then
-															If SplashX <> gintMonsterX(a) Then
-																If SplashY <> gintMonsterY(a) Then
+															If SplashX <> gintMonsterX(a) Or SplashY <> gintMonsterY(a) Then
 
-																	' d still holds the damage already reduced for the
-																	' target and for earlier splash victims. Each
-																	' reduction here applies on top of the previous
-																	' ones. For example, 40 Fire damage becomes 30 on a
-																	' target with 25 Fire resistance, then 15 on a
-																	' diagonal neighbour with 50.
+																	' d starts again from the skill's damage for each
+																	' victim. For example, 40 Fire damage becomes 20 on
+																	' a neighbour with 50 Fire resistance.
+																	d = gintDataSkillDmg(intCycleSkill) + (gintDataSkillDmgLvl(intCycleSkill) * gintSkill(intCycleSkill))
 																	If gstrDataSkillDmgType(intCycleSkill) = "Fire" Then d = Int(d * ((100 - gintMonsterFire(n)) / 100))
 																	If gstrDataSkillDmgType(intCycleSkill) = "Ice" Then d = Int(d * ((100 - gintMonsterIce(n)) / 100))
 																	If gstrDataSkillDmgType(intCycleSkill) = "Lit" Then d = Int(d * ((100 - gintMonsterLit(n)) / 100))
@@ -368,7 +363,6 @@ Partial Public Class frmMain
 																	lblM1.BackColor = Color.PaleGoldenrod
 																	lblM1.Text = "Your " & gstrDataSkillName(intCycleSkill) & " inflicted " & d & " splash damage on " & gstrMonsterName(n) & "."
 
-																End If
 															End If
 														End If
 
@@ -474,7 +468,7 @@ Partial Public Class frmMain
 
 									End If
 
-									If gintMonsterLife(a) < 1 Then
+									If gintMonsterLife(a) < 1 And gstrDataSkillName(intCycleSkill) <> "Teleport" Then
 
 										If gstrMonsterName(a) = "Dread Lord" Then
 											diemessage.ShowDialog()

@@ -110,7 +110,7 @@ Partial Public Class frmMain
                             If gintMonsterHostile(x1) = 2 Then gintMonsterHostile(x1) = 3
 
                             'find damage
-                            intMaxDmg = Int(Rnd() * (gintMaxDmg - gintMinDmg) + gintMinDmg)
+                            intMaxDmg = Int(Rnd() * (gintMaxDmg - gintMinDmg + 1) + gintMinDmg)
                             ' Status 6 cuts damage by gintStatusNum(6) percent. With Option Strict
                             ' Off the Double result is rounded to nearest on assignment, not
                             ' truncated: 7 at 30% gives 4.9, stored as 5.
@@ -377,6 +377,7 @@ Partial Public Class frmMain
                                         For y = (gintMonsterY(x1) - 1) To (gintMonsterY(x1) + 1)
                                             For y2 = 1 To 50
                                                 If gintMonsterX(y2) = x4 And gintMonsterY(y2) = y And (x4 <> gintMonsterX(x1) Or y <> gintMonsterY(x1)) Then
+                                                    intDmg = gintDataSkillDmg(intCycleSkill) + gintDataSkillDmgLvl(intCycleSkill) * gintSkill(intCycleSkill)
                                                     If gstrDataSkillDmgType(intCycleSkill) = "Fire" Then intDmg = Int(intDmg * ((100 - gintMonsterFire(y2)) / 100))
                                                     If gstrDataSkillDmgType(intCycleSkill) = "Ice" Then intDmg = Int(intDmg * ((100 - gintMonsterIce(y2)) / 100))
                                                     If gstrDataSkillDmgType(intCycleSkill) = "Lit" Then intDmg = Int(intDmg * ((100 - gintMonsterLit(y2)) / 100))
@@ -495,7 +496,7 @@ Partial Public Class frmMain
                             End If
 
                             'monster has been killed
-                            If gintMonsterLife(x1) < 1 Then
+                            If gintMonsterLife(x1) < 1 And gstrDataSkillName(intCycleSkill) <> "Teleport" Then
 
                                 'game won?
                                 If gstrMonsterName(x1) = "Dread Lord" Then

@@ -286,7 +286,8 @@ Partial Public Class frmMain
             If gintMonsterStatus(mon, 6) > 0 Then moves = moves - 1
             If gintMonsterStatus(mon, 8) > 0 Then moves = moves + 1
             'MONSTER CONTACT CHECK
-            If gstrMonsterName(mon) <> "" Then
+            ' A stunned monster sits out the whole turn.
+            If gstrMonsterName(mon) <> "" And gintMonsterStatus(mon, 1) = 0 Then
                 'CHECK TO SEE IF MONSTER AND PLAYER SHOULD MEET
                 If gintMonsterX(mon) > gintX - 6 And gintMonsterX(mon) < gintX + 6 And gintMonsterY(mon) > gintY - 6 And gintMonsterY(mon) < gintY + 6 And gintMonsterMeet(mon) = 0 And gintMonsterHostile(mon) < 3 Then
                     ' Meeting happens once per monster: within 5 tiles on both axes and not in
@@ -883,7 +884,8 @@ Partial Public Class frmMain
                 End If
 
                 ' Each pass of this loop is one move or action. The body runs before the Until
-                ' test, so every named monster gets at least one pass per turn.
+                ' test, so every named monster that is not stunned gets at least one pass per
+                ' turn.
                 Do
                     'UPDATE MAP
                     UpdateUnitsMap()
@@ -913,11 +915,11 @@ Partial Public Class frmMain
                     ' still holds its distance to the player (or 100 after the cloak roll), so
                     ' only foes nearer than that qualify.
                     For j = 1 To 50
-                        If dist > Math.Abs(gintMonsterX(j) - gintMonsterX(mon)) + Math.Abs(gintMonsterY(j) - gintMonsterY(mon)) And gintMonsterHostile(mon) = 3 And gintMonsterHostile(j) = 1 Then
+                        If dist > Math.Abs(gintMonsterX(j) - gintMonsterX(mon)) + Math.Abs(gintMonsterY(j) - gintMonsterY(mon)) And gintMonsterHostile(mon) = 3 And gintMonsterHostile(j) = 1 And gstrMonsterName(j) <> "" Then
                             target = j
                             dist = Math.Abs(gintMonsterX(j) - gintMonsterX(mon)) + Math.Abs(gintMonsterY(j) - gintMonsterY(mon))
                         End If
-                        If dist > Math.Abs(gintMonsterX(j) - gintMonsterX(mon)) + Math.Abs(gintMonsterY(j) - gintMonsterY(mon)) And gintMonsterHostile(mon) = 1 And gintMonsterHostile(j) = 3 Then
+                        If dist > Math.Abs(gintMonsterX(j) - gintMonsterX(mon)) + Math.Abs(gintMonsterY(j) - gintMonsterY(mon)) And gintMonsterHostile(mon) = 1 And gintMonsterHostile(j) = 3 And gstrMonsterName(j) <> "" Then
                             target = j
                             dist = Math.Abs(gintMonsterX(j) - gintMonsterX(mon)) + Math.Abs(gintMonsterY(j) - gintMonsterY(mon))
                         End If
@@ -1189,16 +1191,17 @@ Partial Public Class frmMain
                                                 MessageBox.Show(gstrMonsterName(mon) & " has killed you. Your body falls onto the cold floor below." & Chr(13) + Chr(10) & "Soon your body's form begin to become disfigured and hair sprouts all over you." & Chr(13) + Chr(10) & "You lose all sense of humanity. The hunt is all that matters..." & Chr(13) + Chr(10) & Chr(13) + Chr(10) & gstrMonsterName(mon) & " growls at you and sniffs the air for more prey...", "You have been slain!")
                                                 mnuGameFloor.Enabled = True
                                             Else
-                                                ' Any other killer shows the modal game-over dialog
-                                                ' and then calls StartGame. This handler has no exit
-                                                ' here, so the lines after it still execute.
+                                                ' Any other killer shows the modal game-over dialog,
+                                                ' calls StartGame and ends this turn.
                                                 frmGameOver.ShowDialog()
                                                 StartGame()
+                                                Exit Sub
                                             End If
                                         Else
                                             'OTHER GAME OVER MESSAGES
                                             frmGameOver.ShowDialog()
                                             StartGame()
+                                            Exit Sub
                                         End If
                                     End If
                                     If target > 0 And target < 51 Then
@@ -1218,6 +1221,16 @@ Partial Public Class frmMain
                                             Messages()
                                             lblM1.BackColor = Color.LightPink
                                             lblM1.Text = gstrMonsterName(target) & " has been slain."
+                                            chance = Int(Rnd() * 100)
+                                            ' On a 0–9 roll (10%) a tile code chosen by floor band
+                                            ' is written: 2 for floors 1–5, 6 for 6–10, 10 for
+                                            ' 11–15 and 14 from floor 16 up.
+                                            If chance < 10 Then
+                                                If gintFloor < 6 Then gintLevel(gintMonsterX(target), gintMonsterY(target)) = 2
+                                                If gintFloor > 5 And gintFloor < 11 Then gintLevel(gintMonsterX(target), gintMonsterY(target)) = 6
+                                                If gintFloor > 10 And gintFloor < 16 Then gintLevel(gintMonsterX(target), gintMonsterY(target)) = 10
+                                                If gintFloor > 15 Then gintLevel(gintMonsterX(target), gintMonsterY(target)) = 14
+                                            End If
                                             ' Vampires convert the listed human-type victims
                                             ' instead of clearing the slot. The victim keeps its
                                             ' position and every stat not set here, and takes the
@@ -1286,16 +1299,6 @@ Partial Public Class frmMain
                                             ' next level And Human) Or (exp above next level And
                                             ' Vampire). Other races never level up here.
                                             If gintExp > gintNextLevel And gstrRace = "Human" Or gintExp > gintNextLevel And gstrRace = "Vampire" Then GainLevel()
-                                            chance = Int(Rnd() * 100)
-                                            ' On a 0–9 roll (10%) a tile code chosen by floor band
-                                            ' is written: 2 for floors 1–5, 6 for 6–10, 10 for
-                                            ' 11–15 and 14 from floor 16 up.
-                                            If chance < 10 Then
-                                                If gintFloor < 6 Then gintLevel(gintMonsterX(target), gintMonsterY(target)) = 2
-                                                If gintFloor > 5 And gintFloor < 11 Then gintLevel(gintMonsterX(target), gintMonsterY(target)) = 6
-                                                If gintFloor > 10 And gintFloor < 16 Then gintLevel(gintMonsterX(target), gintMonsterY(target)) = 10
-                                                If gintFloor > 15 Then gintLevel(gintMonsterX(target), gintMonsterY(target)) = 14
-                                            End If
                                             UpdateStats()
                                             LoadMap()
                                             UpdateUnitsMap()
@@ -1504,11 +1507,13 @@ Partial Public Class frmMain
                                             Else
                                                 frmGameOver.ShowDialog()
                                                 StartGame()
+                                                Exit Sub
                                             End If
                                         Else
                                             'OTHER GAME OVER MESSAGES
                                             frmGameOver.ShowDialog()
                                             StartGame()
+                                            Exit Sub
                                         End If
                                     End If
                                     If target > 0 And target < 51 Then
@@ -1522,12 +1527,6 @@ Partial Public Class frmMain
                                             Messages()
                                             lblM1.BackColor = Color.LightPink
                                             lblM1.Text = gstrMonsterName(target) & " has been slain."
-                                            ' Unlike the plain melee kill above, this path always
-                                            ' clears the victim's slot and never converts it.
-                                            gstrMonsterName(target) = ""
-                                            gintMonsterX(target) = 0
-                                            gintMonsterY(target) = 0
-                                            If gintExp > gintNextLevel And gstrRace = "Human" Or gintExp > gintNextLevel And gstrRace = "Vampire" Then GainLevel()
                                             chance = Int(Rnd() * 100)
                                             If chance < 10 Then
                                                 If gintFloor < 6 Then gintLevel(gintMonsterX(target), gintMonsterY(target)) = 2
@@ -1535,6 +1534,12 @@ Partial Public Class frmMain
                                                 If gintFloor > 10 And gintFloor < 16 Then gintLevel(gintMonsterX(target), gintMonsterY(target)) = 10
                                                 If gintFloor > 15 Then gintLevel(gintMonsterX(target), gintMonsterY(target)) = 14
                                             End If
+                                            ' Unlike the plain melee kill above, this path always
+                                            ' clears the victim's slot and never converts it.
+                                            gstrMonsterName(target) = ""
+                                            gintMonsterX(target) = 0
+                                            gintMonsterY(target) = 0
+                                            If gintExp > gintNextLevel And gstrRace = "Human" Or gintExp > gintNextLevel And gstrRace = "Vampire" Then GainLevel()
                                             UpdateStats()
                                             LoadMap()
                                             UpdateUnitsMap()
@@ -1599,7 +1604,8 @@ Partial Public Class frmMain
                                     For x = gintMonsterX(target) - 1 To gintMonsterX(target) + 1
                                         For y = gintMonsterY(target) - 1 To gintMonsterY(target) + 1
                                             For cnt = 1 To 50
-                                                If gintMonsterX(cnt) = x And gintMonsterY(cnt) = y And x <> gintMonsterX(target) And y <> gintMonsterY(target) Then
+                                                If gintMonsterX(cnt) = x And gintMonsterY(cnt) = y And (x <> gintMonsterX(target) Or y <> gintMonsterY(target)) Then
+                                                    dmg = gintDataSkillDmg(skill) + (gintDataSkillDmgLvl(skill) * gintMonsterSkillLvl(mon))
                                                     If gstrDataSkillDmgType(skill) = "Fire" Then dmg = Int(dmg * ((100 - gintMonsterFire(cnt)) / 100))
                                                     If gstrDataSkillDmgType(skill) = "Ice" Then dmg = Int(dmg * ((100 - gintMonsterIce(cnt)) / 100))
                                                     If gstrDataSkillDmgType(skill) = "Lit" Then dmg = Int(dmg * ((100 - gintMonsterLit(cnt)) / 100))
@@ -1718,7 +1724,8 @@ Partial Public Class frmMain
                                 If target < 51 Then lblM1.Text = gstrMonsterName(mon) & " has drained " & gintDataSkillMagicNum(skill) + (gintDataSkillMagicNumLvl(skill) * gintMonsterSkillLvl(mon)) & " mana from " & gstrMonsterName(target) & "."
                                 If target = 51 Then lblM1.Text = gstrMonsterName(mon) & " has drained " & gintDataSkillMagicNum(skill) + (gintDataSkillMagicNumLvl(skill) * gintMonsterSkillLvl(mon)) & " mana from you."
                             End If
-                            If gstrDataSkillMagic(skill) = "Heal" And target < 51 Then
+                            ' Heal only lands on the healer's own side.
+                            If gstrDataSkillMagic(skill) = "Heal" And target < 51 AndAlso gintMonsterHostile(target) = gintMonsterHostile(mon) Then
                                 'HEAL CALC
                                 gintMonsterLife(target) = gintMonsterLife(target) + (gintDataSkillMagicNum(skill) + (gintDataSkillMagicNumLvl(skill) * gintMonsterSkillLvl(mon)))
                                 ' i ends on the last table entry that matches the target's name. A
@@ -1744,6 +1751,7 @@ Partial Public Class frmMain
                                 If chance > gintLife Then
                                     MessageBox.Show(gstrMonsterName(mon) & " has possessed your body. You lose all control over your self as evil thoughts corrupt your mind.", "You have been possessed!")
                                     StartGame()
+                                    Exit Sub
                                 Else
                                     Messages()
                                     lblM1.BackColor = Color.PaleGoldenrod
@@ -1825,11 +1833,13 @@ Partial Public Class frmMain
                                     Else
                                         frmGameOver.ShowDialog()
                                         StartGame()
+                                        Exit Sub
                                     End If
                                 Else
                                     'OTHER GAME OVER MESSAGES
                                     frmGameOver.ShowDialog()
                                     StartGame()
+                                    Exit Sub
                                 End If
                             End If
                             If target > 0 And target < 51 Then
@@ -1845,6 +1855,13 @@ Partial Public Class frmMain
                                     Messages()
                                     lblM1.BackColor = Color.LightPink
                                     lblM1.Text = gstrMonsterName(target) & " has been slain."
+                                    chance = Int(Rnd() * 100)
+                                    If chance < 10 Then
+                                        If gintFloor < 6 Then gintLevel(gintMonsterX(target), gintMonsterY(target)) = 2
+                                        If gintFloor > 5 And gintFloor < 11 Then gintLevel(gintMonsterX(target), gintMonsterY(target)) = 6
+                                        If gintFloor > 10 And gintFloor < 16 Then gintLevel(gintMonsterX(target), gintMonsterY(target)) = 10
+                                        If gintFloor > 15 Then gintLevel(gintMonsterX(target), gintMonsterY(target)) = 14
+                                    End If
                                     ' Skill kills convert a wider list than vampire kills,
                                     ' including Sorceress and Rogue. They set fixed life values
                                     ' instead of copying the killer's life.
@@ -1909,13 +1926,6 @@ Partial Public Class frmMain
                                         gintMonsterY(target) = 0
                                     End If
                                     If gintExp > gintNextLevel And gstrRace = "Human" Or gintExp > gintNextLevel And gstrRace = "Vampire" Then GainLevel()
-                                    chance = Int(Rnd() * 100)
-                                    If chance < 10 Then
-                                        If gintFloor < 6 Then gintLevel(gintMonsterX(target), gintMonsterY(target)) = 2
-                                        If gintFloor > 5 And gintFloor < 11 Then gintLevel(gintMonsterX(target), gintMonsterY(target)) = 6
-                                        If gintFloor > 10 And gintFloor < 16 Then gintLevel(gintMonsterX(target), gintMonsterY(target)) = 10
-                                        If gintFloor > 15 Then gintLevel(gintMonsterX(target), gintMonsterY(target)) = 14
-                                    End If
                                     UpdateStats()
                                     LoadMap()
                                     UpdateUnitsMap()

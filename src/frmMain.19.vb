@@ -173,17 +173,23 @@ Partial Public Class frmMain
         'Update equipped dropdowns. provided the race qualifies
         '(Support weapons/armors)
         Dim intCanUseWep2 As Integer
-        ' Defaults to 1 when no weapon name matches gstrWeapon. Otherwise it takes the matched
+        ' Defaults to 1 when no weapon name matches gstrWType. Otherwise it takes the matched
         ' weapon's hand count, and a shield only counts when this is 1. If several entries share a
         ' name, the last one wins.
         intCanUseWep2 = 1
         For i = 1 To 31
-            If gstrWeapon = gstrDataWeaponName(i) Then intCanUseWep2 = gintDataWeaponHands(i)
+            If gstrWType = gstrDataWeaponName(i) Then intCanUseWep2 = gintDataWeaponHands(i)
         Next i
 
         ' Only Human and Vampire can wear equipment. Every other race has all slots and the item
-        ' list disabled, so no item mods apply to them.
+        ' list disabled, so no item mods apply to them. For Human and Vampire each slot starts
+        ' disabled, with no shield block, and is enabled below only if its item is usable now.
         If gstrRace = "Human" Or gstrRace = "Vampire" Then
+            lblWeapon.Enabled = False
+            lblArmor.Enabled = False
+            lblHelmet.Enabled = False
+            lblShield.Enabled = False
+            gintSBlock = 0
 
             For i = 1 To 31
                 If gstrDataWeaponName(i) = gstrWType Then

@@ -13,6 +13,7 @@ Partial Public Class frmMain
 		Dim strHold As String
 		Dim intHold As Integer
 		Dim intCycleLevel As Integer
+		Dim intWeaponHands As Integer
 
 		Do
 			intX = intX + 1 'Increases count
@@ -74,9 +75,11 @@ Partial Public Class frmMain
 			'***Shield Effects***
 			lblShield.Enabled = True
 			' The shield stays equipped but gives no defense or block, and its label is greyed,
-			' when the strength requirement is not met or the hands value at this level is above
-			' 1.
-			If gintDataShieldStr(intShieldLevel) > gintStr Or gintDataWeaponHands(intShieldLevel) > 1 Then
+			' when the strength requirement is not met or the equipped weapon needs both hands.
+			For intS = 1 To 31
+				If gstrDataWeaponName(intS) = gstrWType Then intWeaponHands = gintDataWeaponHands(intS)
+			Next intS
+			If gintDataShieldStr(intShieldLevel) > gintStr Or intWeaponHands > 1 Then
 				lblShield.Enabled = False
 				gintSDef = 0
 				gintSBlock = 0

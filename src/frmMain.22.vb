@@ -33,18 +33,18 @@ Partial Public Class frmMain
             Do
                 intSkillCount = intSkillCount + 1
                 intCycleSkill = intCycleSkill + 1
-                ' Passing index 32 ends the search. The count is forced to 32 so the loop exits
+                ' Passing index 32 ends the search. The count is forced to 33 so the loop exits
                 ' and the block below turns it into the "no skill" state. Clicking through every
                 ' learned skill therefore always comes back round to plain attack mode.
                 If intCycleSkill > 32 Then
                     intCycleSkill = 0
-                    intSkillCount = 32
+                    intSkillCount = 33
                 End If
-            Loop Until (gintSkill(intCycleSkill) > 0 And gstrDataSkillName(intCycleSkill) <> "Regenerate" And gstrDataSkillName(intCycleSkill) <> "Will") Or intSkillCount > 31
-            ' A count above 31 means no usable skill was found before the wrap, so selection
+            Loop Until (gintSkill(intCycleSkill) > 0 And gstrDataSkillName(intCycleSkill) <> "Regenerate" And gstrDataSkillName(intCycleSkill) <> "Will") Or intSkillCount > 32
+            ' A count above 32 means no usable skill was found before the wrap, so selection
             ' resets to index 0. For example, starting at index 5 with the next learned skill at
             ' 9, the loop stops with a count of 4 and selects 9.
-            If intSkillCount > 31 Then
+            If intSkillCount > 32 Then
                 intCycleSkill = 0
                 intSkillCount = 0
             End If

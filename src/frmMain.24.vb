@@ -47,7 +47,8 @@ Partial Public Class frmMain
         End Select
     End Sub
     Private Sub MenuItem11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem11.Click
-        SaveFileDialog.ShowDialog()
+        ' A cancelled dialog saves nothing and keeps the last file name.
+        If SaveFileDialog.ShowDialog() <> DialogResult.OK Then Exit Sub
         strSave = SaveFileDialog.FileName
         ' An empty file name means nothing is written and no message is shown.
         If strSave <> "" Then
@@ -250,6 +251,7 @@ Partial Public Class frmMain
         Write(1, gintX, gintY)
         FileClose(1)
         frmDlg.ShowDialog()
+        frmDlg.Dispose()
     End Sub
 
     Private Sub mnuMiniMap_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuMiniMap.Click
@@ -287,6 +289,7 @@ Partial Public Class frmMain
 
         ' The dialog is modal, so Game.dat is read back only after it closes.
         frmDlg.ShowDialog()
+        frmDlg.Dispose()
 
         ' The dialog must leave Game.dat holding an integer as its first value; otherwise Input
         ' reads the first skill name that was written above.

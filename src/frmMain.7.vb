@@ -32,6 +32,7 @@ Partial Public Class frmMain
 
         '*** Show New Game Form, get name, sex, difficulty level ***
         frmNewGame.ShowDialog()
+        frmNewGame.Dispose()
 
         Dim strFile As String
 

@@ -237,9 +237,9 @@ Partial Public Class frmMain
             ToolTip.SetToolTip(lblWeapon, gstrWeapon & vbNewLine & gstrWType & vbNewLine & "Dmg: " & gintWMinDmg & "-" & gintWMaxDmg & vbNewLine & "Req. Str/Dex: " & gintDataWeaponStr(M) & "/" & gintDataWeaponDex(M))
         End If
         'Find armor's location on the Database
+        M = 0
         For L = 1 To 13
-            ' The bound 13 must cover the armour table. If no name matches, M still holds the
-            ' weapon's row, and the armour tooltip reads that row.
+            ' The bound 13 must cover the armour table. If no name matches, M stays 0.
             If gstrAType = gstrDataArmorName(L) Then
                 M = L
             End If
@@ -323,8 +323,9 @@ Partial Public Class frmMain
         End If
 
         'Find helmet's location on the Database
+        M = 0
         For L = 1 To 7
-            ' This is the same lookup over 7 helmet rows. On no match, M keeps the armour's row.
+            ' This is the same lookup over 7 helmet rows. On no match, M stays 0.
             If gstrHType = gstrDataHelmetName(L) Then
                 M = L
             End If
@@ -406,8 +407,9 @@ Partial Public Class frmMain
         End If
 
         'Find shield's location on the Database
+        M = 0
         For L = 1 To 5
-            ' This is the same lookup over 5 shield rows. On no match, M keeps the helmet's row.
+            ' This is the same lookup over 5 shield rows. On no match, M stays 0.
             If gstrSType = gstrDataShieldName(L) Then
                 M = L
             End If

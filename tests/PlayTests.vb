@@ -47,6 +47,14 @@ Public Class PlayTests
                 DirectCast(main.AcceptButton, Button).PerformClick()
                 Assert.Equal(1, Part(main, "gintTurns"))
                 Assert.Equal(4, Part(main, "gintMoves"))
+
+                ' A stunned monster sits the turn out: it neither comes closer nor strikes.
+                OnlyMonster(main, "Giant Rat", 0, -2, 3, 50)
+                SetItem(main, "gintLevel", 1, 50, 49)
+                SetItem(main, "gintMonsterStatus", 3, 1, 1)
+                Click(main, "btnEndTurn")
+                Assert.Equal({50, 48}, {Item(main, "gintMonsterX", 1), Item(main, "gintMonsterY", 1)})
+                Assert.Equal(Part(main, "gintMaxLife"), Part(main, "gintLife"))
             End Sub)
     End Sub
 
@@ -90,6 +98,56 @@ Public Class PlayTests
                 Click(main, "pic6x6")
                 Assert.Equal(10 + 20, Part(main, "gintLife"))
                 Assert.Contains("restored 20", Text(main, "lblM1"))
+
+                ' In every direction, FireBomb (19 fire) splashes both neighbours of its target,
+                ' the one beside it and the one on its corner, and 50% resistance halves it for each.
+                SetItem(main, "gintSkill", 0, 4)
+                SetItem(main, "gintSkill", 0, 8)
+                SetItem(main, "gintSkill", 1, 13)
+                Click(main, "mnuGameUnSkill")
+                Click(main, "mnuGameSkill")
+                Assert.Equal("FireBomb", Text(main, "btnSkill"))
+                Dim directions As New Dictionary(Of String, Point) From {{"btnUp", New Point(0, -1)}, {"btnDown", New Point(0, 1)}, {"btnLeft", New Point(-1, 0)}, {"btnRight", New Point(1, 0)}}
+                For Each direction As KeyValuePair(Of String, Point) In directions
+                    Dim d As Point = direction.Value
+                    OnlyMonster(main, "Giant Rat", 2 * d.X, 2 * d.Y, 3, 100)
+                    Dim beside As New Point(50 + 2 * d.X + Math.Abs(d.Y), 50 + 2 * d.Y + Math.Abs(d.X))
+                    For Each neighbour As Point In {beside, beside + New Size(d)}
+                        Dim slot As Integer = If(neighbour = beside, 2, 3)
+                        SetItem(main, "gstrMonsterName", "Giant Rat", slot)
+                        SetItem(main, "gintMonsterHostile", 3, slot)
+                        SetItem(main, "gintMonsterLife", 100, slot)
+                        SetItem(main, "gintMonsterX", neighbour.X, slot)
+                        SetItem(main, "gintMonsterY", neighbour.Y, slot)
+                    Next
+                    For slot As Integer = 1 To 3
+                        SetItem(main, "gintMonsterFire", 50, slot)
+                    Next
+                    SetPart(main, "gintMoves", 4)
+                    SetPart(main, "gintMana", 20)
+                    Click(main, direction.Key)
+                    Assert.Equal({91, 91, 91}, {1, 2, 3}.Select(Function(s) CInt(Item(main, "gintMonsterLife", s))))
+                Next
+
+                ' Teleport hops five tiles, and a slot emptied by an earlier kill is not slain again.
+                SetItem(main, "gintSkill", 0, 13)
+                SetItem(main, "gintSkill", 1, 30)
+                Click(main, "mnuGameUnSkill")
+                Click(main, "mnuGameSkill")
+                Assert.Equal("Teleport", Text(main, "btnSkill"))
+                For Each direction As KeyValuePair(Of String, Point) In directions
+                    Dim d As Point = direction.Value
+                    OnlyMonster(main, "Giant Rat", 3, 3, 3, 0)
+                    SetItem(main, "gstrMonsterName", "", 1)
+                    SetItem(main, "gintMonsterX", 0, 1)
+                    SetItem(main, "gintMonsterY", 0, 1)
+                    SetItem(main, "gintLevel", 1, 50 + 5 * d.X, 50 + 5 * d.Y)
+                    SetPart(main, "gintMoves", 4)
+                    SetPart(main, "gintMana", 20)
+                    Click(main, direction.Key)
+                    Assert.Equal({50 + 5 * d.X, 50 + 5 * d.Y, 0}, {Part(main, "gintX"), Part(main, "gintY"), Part(main, "gintExp")})
+                    Assert.DoesNotContain("slain", Text(main, "lblM1"))
+                Next
             End Sub)
     End Sub
 
@@ -183,6 +241,11 @@ Public Class PlayTests
                 Thread.Sleep(1100)
                 Click(main, "mnuFileSave")
                 Assert.True(File.GetLastWriteTime("mine.sav") > written)
+                ' A cancelled Save As writes nothing and reports nothing.
+                Dim before As Integer = Shown.Count
+                AnswerFile(main, "SaveFileDialog", Nothing)
+                Click(main, "MenuItem11")
+                Assert.Equal({"DialogForm|Save As|"}, Shown.Skip(before))
 
                 For Each menu As String In {"mnuAutoTurn", "mnuAutoAttack", "mnuIgnorePlainItems", "mnuIgnoreTrade", "mnuIgnorePotions", "mnuIgnoreChat"}
                     Click(main, menu)

@@ -21,7 +21,7 @@ Public Class RuleTests
                     Strike(main)
                     hits.Add(before - CInt(Item(main, "gintMonsterLife", 1)))
                 Next
-                Assert.True(hits.All(Function(d) d >= 1 And d <= 6), String.Join(",", hits))
+                Assert.True(hits.All(Function(d) d >= 1 And d <= 7), String.Join(",", hits))
                 Assert.True(hits.Count >= 4)
 
                 SetItem(main, "gintMonsterBlock", 100, 1)

@@ -29,13 +29,29 @@ Public Class SlipTests
                 Dim main As frmMain = NewGame("Gunn", "M", 1)
                 Assert.Equal("Defense 3", Text(main, "lblDefense"))
                 SetPart(main, "gintStr", 40)
-                SetItem(main, "gstrInventory", "Claymore", 1)
+                SetItem(main, "gstrInventory", "Rusty Claymore", 1)
                 SetItem(main, "gstrItemType", "Claymore", 1)
                 SetItem(main, "gintItemCategory", "1", 1)
                 Click(main, "btnWeapon")
-                Assert.Equal("Claymore", Text(main, "lblWeapon"))
-                Assert.False(DirectCast(Part(main, "lblShield"), Label).Enabled)
+                Assert.Equal("Rusty Claymore", Text(main, "lblWeapon"))
+                Dim shield As Label = DirectCast(Part(main, "lblShield"), Label)
+                Assert.False(shield.Enabled)
                 Assert.Equal("Defense 2", Text(main, "lblDefense"))
+
+                ' A shield cycled in stays out while both hands are busy. Back to one hand, either
+                ' shield button gives it its full defence and block.
+                SetItem(main, "gstrInventory", "Tower Shield", 2)
+                SetItem(main, "gstrItemType", "Tower Shield", 2)
+                SetItem(main, "gintItemCategory", "4", 2)
+                Click(main, "mnuShield")
+                Assert.Equal({"Tower Shield", "False", "Defense 2", "0"}, {Text(main, "lblShield"), CStr(shield.Enabled), Text(main, "lblDefense"), CStr(Part(main, "gintBlock"))})
+                Click(main, "btnWeapon")
+                Assert.True(shield.Enabled)
+                Dim full() As String = {Text(main, "lblDefense"), CStr(Part(main, "gintBlock"))}
+                Click(main, "btnShield")
+                Click(main, "btnShield")
+                Assert.Equal({"Tower Shield", "True", full(0), full(1)}, {Text(main, "lblShield"), CStr(shield.Enabled), Text(main, "lblDefense"), CStr(Part(main, "gintBlock"))})
+                Assert.Equal("30", full(1))
             End Sub)
     End Sub
 
