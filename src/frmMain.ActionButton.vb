@@ -3,16 +3,6 @@ Option Strict Off
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
-#Region "Game Variables"
-
-    '*** STATUS VARIABLES
-    '*** SKILL VARIABLES
-
-#End Region
-
-#Region "Windows Designer Items"
-#End Region
-
     ''' <summary>
     ''' a selects the button state: 0 is the plain attack/skill state, 5 is the readied attack, and
     ''' any other value is a skill index into the gstrDataSkill and gintDataSkill arrays.

@@ -1,22 +1,6 @@
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
-#Region " Windows Form Designer generated code "
-
-#End Region
-
-# Region "Declarations"
-
-    ' User Stats
-
-    ' User Equipment
-
-    ' User Inventory
-
-    ' User Profeciencies
-
-#End Region
-
 #Region "Event Editing"
 
     Private Sub mnuGameSkill_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuGameSkill.Click

@@ -4,18 +4,6 @@ Option Explicit On
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
-#Region "Public Variables"
-
-    'level system
-
-    'stats system
-
-    'magic modifiers
-
-    'skill system
-
-#End Region
-
 #Region "Public Subs"
 
     Private Sub mnuFileExit_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuFileExit.Click

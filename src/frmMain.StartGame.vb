@@ -1,18 +1,6 @@
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
-#Region " Globals Declarations (DeclarationsMainAnother) "
-
-    'User Data
-
-    'Data Arrays (Fill once upon start of new game)
-
-    'Temp Monster (Fill as they appear on level)
-
-    'Other
-
-#End Region
-
 #Region " Start Game (StartGame) "
 
     ''' <summary>
