@@ -107,7 +107,7 @@ Partial Public Class frmMain
 
         ' Nothing gives 0 for an Integer. Only slots 1 to 20 are counted, matching the slots saved
         ' below.
-        Dim intItemNumber As Integer = Nothing
+        Dim intItemNumber As Integer
         For intCount = 1 To 20
             If gstrInventory(intCount) <> "" Then
                 intItemNumber = intItemNumber + 1

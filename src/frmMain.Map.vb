@@ -6,8 +6,6 @@ Partial Public Class frmMain
 	
 	
 	Private Sub BuildMap()
-		Dim x As Integer
-		Dim y As Integer
 		Dim i As Integer
 		Dim j As Integer
 		Dim a As Integer
@@ -250,10 +248,6 @@ Partial Public Class frmMain
 	End Sub
 	
 	Private Sub LoadMap()
-		Dim RoomX As Integer
-		Dim RoomY As Integer
-		Dim a As Integer
-		Dim MonsterID As Integer
 		Dim x As Integer
 		Dim y As Integer
 		

@@ -13,8 +13,6 @@ Partial Public Class frmMain
 
         Dim frmNewGame As New frmNewGame
 
-        Dim intAttempts As Integer
-
         'User Settings
         gintFloor = 1
 

@@ -17,7 +17,6 @@ Partial Public Class frmMain
         ' M holds the row found by the most recent table lookup. It is reused by all four
         ' equipment sections in order, so each lookup must run before its own tooltip.
         Dim M As Integer
-        Dim N As Integer
 
         'Set ToolTips
         Dim PToolTip(5) As String
