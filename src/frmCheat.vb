@@ -1,5 +1,5 @@
 ''' <summary>
-''' Asks for a cheat code. MenuItem7_Click reads the code back from Game.dat after the dialog,
+''' Asks for a cheat code. mnuCheatEnable_Click reads the code back from Game.dat after the dialog,
 ''' so it is written whichever way the dialog closes.
 ''' </summary>
 Public Class frmCheat

@@ -34,7 +34,7 @@ Partial Public Class frmMain
     Friend WithEvents mnuHelpInfo As System.Windows.Forms.MenuItem
     Friend WithEvents Monsters As System.Windows.Forms.ImageList
     Friend WithEvents mnuCheat As System.Windows.Forms.MenuItem
-    Friend WithEvents mnuTranform As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuTransform As System.Windows.Forms.MenuItem
     Friend WithEvents lblDefense As System.Windows.Forms.Label
     Friend WithEvents lblDmg As System.Windows.Forms.Label
     Friend WithEvents btnUseItem As System.Windows.Forms.Button
@@ -66,6 +66,6 @@ Partial Public Class frmMain
     Friend WithEvents mnuShield As System.Windows.Forms.MenuItem
     Friend WithEvents mnuItem As System.Windows.Forms.MenuItem
     Friend WithEvents mnuGameUnSkill As System.Windows.Forms.MenuItem
-    Friend WithEvents MenuItem7 As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuCheatEnable As System.Windows.Forms.MenuItem
     Friend WithEvents MenuItem9 As System.Windows.Forms.MenuItem
 End Class

@@ -692,7 +692,7 @@ Partial Public Class frmMain
     ''' <summary>
     ''' The cheat dialog is shown modally first. The code file is read only after it closes.
     ''' </summary>
-    Private Sub MenuItem7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem7.Click
+    Private Sub mnuCheatEnable_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCheatEnable.Click
         ' Allow player to view current inventory and equipment and alter stats for the current character.
         Dim frmCheatDialog As New frmCheat()
 
@@ -718,11 +718,11 @@ Partial Public Class frmMain
         ' shows the refusal message.
         If strInput = "SCBNET" Then
             ' Cheat code enables the Go menu on the main menu
-            mnuTranform.Enabled = True
+            mnuTransform.Enabled = True
             'Enable the floor menu
             mnuGameFloor.Enabled = True
             ' Make the go menu visible
-            mnuTranform.Visible = True
+            mnuTransform.Visible = True
             MenuItem9.Visible = True
             ' Make the go up menu item visible
             mnuCheatStairs.Visible = True

@@ -16,7 +16,7 @@ Partial Public Class frmMain
         Me.mnuFileNew = New System.Windows.Forms.MenuItem
         Me.mnuFileLoad = New System.Windows.Forms.MenuItem
         Me.mnuFileSave = New System.Windows.Forms.MenuItem
-        Me.MenuItem11 = New System.Windows.Forms.MenuItem
+        Me.mnuFileSaveAs = New System.Windows.Forms.MenuItem
         Me.mnuFileExit = New System.Windows.Forms.MenuItem
         Me.MenuItem6 = New System.Windows.Forms.MenuItem
         Me.mnuGameAttack = New System.Windows.Forms.MenuItem
@@ -45,9 +45,9 @@ Partial Public Class frmMain
         Me.MenuItem10 = New System.Windows.Forms.MenuItem
         Me.mnuIgnoreChat = New System.Windows.Forms.MenuItem
         Me.mnuCheat = New System.Windows.Forms.MenuItem
-        Me.MenuItem7 = New System.Windows.Forms.MenuItem
+        Me.mnuCheatEnable = New System.Windows.Forms.MenuItem
         Me.MenuItem9 = New System.Windows.Forms.MenuItem
-        Me.mnuTranform = New System.Windows.Forms.MenuItem
+        Me.mnuTransform = New System.Windows.Forms.MenuItem
         Me.mnuCheatStairs = New System.Windows.Forms.MenuItem
         Me.MenuItem2 = New System.Windows.Forms.MenuItem
         Me.mnuHelpHelp = New System.Windows.Forms.MenuItem
@@ -252,7 +252,7 @@ Partial Public Class frmMain
         'MenuItem1
         '
         Me.MenuItem1.Index = 0
-        Me.MenuItem1.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.mnuFileNew, Me.mnuFileLoad, Me.mnuFileSave, Me.MenuItem11, Me.mnuFileExit})
+        Me.MenuItem1.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.mnuFileNew, Me.mnuFileLoad, Me.mnuFileSave, Me.mnuFileSaveAs, Me.mnuFileExit})
         Me.MenuItem1.Text = "&File"
         '
         'mnuFileNew
@@ -273,10 +273,10 @@ Partial Public Class frmMain
         Me.mnuFileSave.Shortcut = System.Windows.Forms.Shortcut.CtrlS
         Me.mnuFileSave.Text = "&Save"
         '
-        'MenuItem11
+        'mnuFileSaveAs
         '
-        Me.MenuItem11.Index = 3
-        Me.MenuItem11.Text = "Save &As"
+        Me.mnuFileSaveAs.Index = 3
+        Me.mnuFileSaveAs.Text = "Save &As"
         '
         'mnuFileExit
         '
@@ -438,13 +438,13 @@ Partial Public Class frmMain
         'mnuCheat
         '
         Me.mnuCheat.Index = 3
-        Me.mnuCheat.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.MenuItem7, Me.MenuItem9, Me.mnuTranform, Me.mnuCheatStairs})
+        Me.mnuCheat.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.mnuCheatEnable, Me.MenuItem9, Me.mnuTransform, Me.mnuCheatStairs})
         Me.mnuCheat.Text = "&Cheat"
         '
-        'MenuItem7
+        'mnuCheatEnable
         '
-        Me.MenuItem7.Index = 0
-        Me.MenuItem7.Text = "&Enable Cheat"
+        Me.mnuCheatEnable.Index = 0
+        Me.mnuCheatEnable.Text = "&Enable Cheat"
         '
         'MenuItem9
         '
@@ -452,12 +452,12 @@ Partial Public Class frmMain
         Me.MenuItem9.Text = "-"
         Me.MenuItem9.Visible = False
         '
-        'mnuTranform
+        'mnuTransform
         '
-        Me.mnuTranform.Enabled = False
-        Me.mnuTranform.Index = 2
-        Me.mnuTranform.Text = "&Character Stats"
-        Me.mnuTranform.Visible = False
+        Me.mnuTransform.Enabled = False
+        Me.mnuTransform.Index = 2
+        Me.mnuTransform.Text = "&Character Stats"
+        Me.mnuTransform.Visible = False
         '
         'mnuCheatStairs
         '

@@ -6,12 +6,12 @@ Imports VB = Microsoft.VisualBasic
 Partial Public Class frmMain
 	Inherits System.Windows.Forms.Form
 
-	Private Sub mnuTranform_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuTranform.Click
+	Private Sub mnuTransform_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuTransform.Click
 
         ' The dialog edits the character through Game.dat. The file is written before ShowDialog
         ' and read back after it closes. The read order must match the write order exactly, field
         ' for field.
-        Dim test As New frmAllCheat
+        Dim frmAllCheat As New frmAllCheat
 		Dim x As Integer
 
 		Dim intCLevel
@@ -51,7 +51,7 @@ Partial Public Class frmMain
 			Write(1, gintSkill(x))
 		Next
 		FileClose(1)
-		test.ShowDialog()
+		frmAllCheat.ShowDialog()
         FileOpen(1, strFile, OpenMode.Input)
 		Input(1, strName)
 		Input(1, strSex)

@@ -23,7 +23,7 @@ Partial Public Class frmMain
 		Dim f As Integer
 		Dim temp As Integer
 
-		Dim diemessage As New frmWin
+		Dim frmWin As New frmWin
 
 		'FIGHTING
 		Try
@@ -141,7 +141,7 @@ Partial Public Class frmMain
 										' End stops the application at once after the dialog;
 										' nothing after this runs.
 										If gstrMonsterName(a) = "Dread Lord" Then
-											diemessage.ShowDialog()
+											frmWin.ShowDialog()
 											End
 										End If
 
@@ -471,7 +471,7 @@ Partial Public Class frmMain
 									If gintMonsterLife(a) < 1 And gstrDataSkillName(intCycleSkill) <> "Teleport" Then
 
 										If gstrMonsterName(a) = "Dread Lord" Then
-											diemessage.ShowDialog()
+											frmWin.ShowDialog()
 											End
 										End If
 

@@ -46,7 +46,7 @@ Partial Public Class frmMain
                 btnMap_Click(sender, e)
         End Select
     End Sub
-    Private Sub MenuItem11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem11.Click
+    Private Sub mnuFileSaveAs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuFileSaveAs.Click
         ' A cancelled dialog saves nothing and keeps the last file name.
         If SaveFileDialog.ShowDialog() <> DialogResult.OK Then Exit Sub
         strSave = SaveFileDialog.FileName

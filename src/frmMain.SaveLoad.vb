@@ -310,7 +310,7 @@ Partial Public Class frmMain
         FileClose(1)
 
         ' The board is refreshed as StartGame ends (item list, skill and attack state, messages,
-        ' an unseen map) and as after the state is replaced in mnuTranform_Click.
+        ' an unseen map) and as after the state is replaced in mnuTransform_Click.
         cboItem.Items.Clear()
         For intI = 1 To 20
             If gstrInventory(intI) <> "" Then cboItem.Items.Add(gstrInventory(intI))

@@ -32,7 +32,7 @@ Partial Public Class frmMain
         FileClose(1)
 
         'setting up menu
-        If mnuTranform.Visible = False Then mnuGameFloor.Enabled = False
+        If mnuTransform.Visible = False Then mnuGameFloor.Enabled = False
 
         'User Data
         gintTurns = 0

@@ -126,7 +126,7 @@ Partial Public Class frmMain
     Friend WithEvents mnuHelpHelp As System.Windows.Forms.MenuItem
     Friend WithEvents mnuHelpNotes As System.Windows.Forms.MenuItem
     Friend WithEvents mnuHelpAbout As System.Windows.Forms.MenuItem
-    Friend WithEvents MenuItem11 As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuFileSaveAs As System.Windows.Forms.MenuItem
     Friend WithEvents lblLevel As System.Windows.Forms.Label
     Friend WithEvents lblExp As System.Windows.Forms.Label
     Friend WithEvents lblLife As System.Windows.Forms.Label

@@ -6,7 +6,7 @@ Public Class CheatTests
                                DirectCast(Part(f, "txtCode"), TextBox).Text = code
                                Click(f, "btnOK")
                            End Sub)
-        Click(main, "MenuItem7")
+        Click(main, "mnuCheatEnable")
     End Sub
 
     Private Shared Function Menu(ByVal main As frmMain, ByVal name As String) As MenuItem
@@ -17,10 +17,10 @@ Public Class CheatTests
     Public Sub CodeSCBNETEnablesCharacterStatsAndShowMap()
         Run(Sub()
                 Dim main As frmMain = NewGame("Plain", "M", 1)
-                Assert.False(Menu(main, "mnuTranform").Visible)
+                Assert.False(Menu(main, "mnuTransform").Visible)
                 EnterCode(main, "SCBNET")
                 Assert.Contains("MessageBoxForm|Correct!|Cheats enabled!", Shown)
-                Assert.True(Menu(main, "mnuTranform").Visible And Menu(main, "mnuTranform").Enabled And Menu(main, "mnuCheatStairs").Enabled)
+                Assert.True(Menu(main, "mnuTransform").Visible And Menu(main, "mnuTransform").Enabled And Menu(main, "mnuCheatStairs").Enabled)
 
                 Answer("frmAllCheat", Sub(f)
                                           DirectCast(Part(f, "txtName"), TextBox).Text = "Morg"
@@ -32,7 +32,7 @@ Public Class CheatTests
                                           Click(f, "btnSkillAdd")
                                           Click(f, "btnOkay")
                                       End Sub)
-                Click(main, "mnuTranform")
+                Click(main, "mnuTransform")
                 Assert.Equal({"Morg", "Vampire", "Lvl 5"}, {Text(main, "lblName"), Text(main, "lblRace"), Text(main, "lblLevel")})
                 Assert.Equal(40, Part(main, "gintStr"))
                 Assert.Equal(2, Item(main, "gintSkill", 4))
@@ -51,9 +51,9 @@ Public Class CheatTests
                 Dim main As frmMain = NewGame()
                 EnterCode(main, "LETMEIN")
                 Answer("frmCheat", Sub(f) f.Close())
-                Click(main, "MenuItem7")
+                Click(main, "mnuCheatEnable")
                 Assert.Equal(2, Shown.Where(Function(s) s = "MessageBoxForm|Wrong!|No cheating for you!").Count())
-                Assert.False(Menu(main, "mnuTranform").Visible Or Menu(main, "mnuHelpReset").Visible)
+                Assert.False(Menu(main, "mnuTransform").Visible Or Menu(main, "mnuHelpReset").Visible)
 
                 EnterCode(main, "RESET")
                 Assert.True(Menu(main, "mnuHelpReset").Visible And Menu(main, "mnuHelpReset").Enabled)

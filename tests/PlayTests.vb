@@ -235,7 +235,7 @@ Public Class PlayTests
                 Assert.Equal({here, here}, places)
 
                 AnswerFile(main, "SaveFileDialog", Path.GetFullPath("mine"))
-                Click(main, "MenuItem11")
+                Click(main, "mnuFileSaveAs")
                 Assert.True(File.Exists("mine.sav"))
                 Dim written As Date = File.GetLastWriteTime("mine.sav")
                 Thread.Sleep(1100)
@@ -244,7 +244,7 @@ Public Class PlayTests
                 ' A cancelled Save As writes nothing and reports nothing.
                 Dim before As Integer = Shown.Count
                 AnswerFile(main, "SaveFileDialog", Nothing)
-                Click(main, "MenuItem11")
+                Click(main, "mnuFileSaveAs")
                 Assert.Equal({"DialogForm|Save As|"}, Shown.Skip(before))
 
                 For Each menu As String In {"mnuAutoTurn", "mnuAutoAttack", "mnuIgnorePlainItems", "mnuIgnoreTrade", "mnuIgnorePotions", "mnuIgnoreChat"}
