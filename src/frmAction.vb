@@ -77,50 +77,50 @@ Public Class frmAction
             btnPoisonDart.Visible = True
             ' Arithmetic binds tighter than &, so each "base + perLevel * level" sum is worked out
             ' before it is joined to the text. For example, mana 5, manaLvl 2 and level 3 give a
-            ' cost of 5 + (2 * 3) = 11. Chr(13) & Chr(10) starts a new tooltip line.
-            ToolTip.SetToolTip(btnPoisonDart, "Level: " & gintSkill(1) & Chr(13) & Chr(10) & "Mana Cost: " & gintDataSkillMana(1) + (gintDataSkillManaLvl(1) * gintSkill(1)) & Chr(13) & Chr(10) & "Range: " & gintDataSkillRange(1) & Chr(13) & Chr(10) & "Radius: " & gintDataSkillRadius(1) & Chr(13) & Chr(10) & "Inflicts " & gintDataSkillDmg(1) + (gintDataSkillDmgLvl(1) * gintSkill(1)) & " Poison Damage.")
+            ' cost of 5 + (2 * 3) = 11. vbCrLf starts a new tooltip line.
+            ToolTip.SetToolTip(btnPoisonDart, "Level: " & gintSkill(1) & vbCrLf & "Mana Cost: " & gintDataSkillMana(1) + (gintDataSkillManaLvl(1) * gintSkill(1)) & vbCrLf & "Range: " & gintDataSkillRange(1) & vbCrLf & "Radius: " & gintDataSkillRadius(1) & vbCrLf & "Inflicts " & gintDataSkillDmg(1) + (gintDataSkillDmgLvl(1) * gintSkill(1)) & " Poison Damage.")
         End If
 
         If gintSkill(2) > 0 Then
             btnStun.Visible = True
             ' Turn counts come from the MagicNum fields, not from the Dmg fields used by the
             ' damage skills.
-            ToolTip.SetToolTip(btnStun, "Level: " & gintSkill(2) & Chr(13) & Chr(10) & "Mana Cost: " & gintDataSkillMana(2) + (gintDataSkillManaLvl(2) * gintSkill(2)) & Chr(13) & Chr(10) & "Range: " & gintDataSkillRange(2) & Chr(13) & Chr(10) & "Radius: " & gintDataSkillRadius(2) & Chr(13) & Chr(10) & "Target Becomes Stunned for " & gintDataSkillMagicNum(2) + (gintDataSkillMagicNumLvl(2) * gintSkill(2)) & " Turns.")
+            ToolTip.SetToolTip(btnStun, "Level: " & gintSkill(2) & vbCrLf & "Mana Cost: " & gintDataSkillMana(2) + (gintDataSkillManaLvl(2) * gintSkill(2)) & vbCrLf & "Range: " & gintDataSkillRange(2) & vbCrLf & "Radius: " & gintDataSkillRadius(2) & vbCrLf & "Target Becomes Stunned for " & gintDataSkillMagicNum(2) + (gintDataSkillMagicNumLvl(2) * gintSkill(2)) & " Turns.")
         End If
 
         If gintSkill(3) > 0 Then
             btnPoisonStrike.Visible = True
-            ToolTip.SetToolTip(btnPoisonStrike, "Level: " & gintSkill(3) & Chr(13) & Chr(10) & "Mana Cost: " & gintDataSkillMana(3) + (gintDataSkillManaLvl(3) * gintSkill(3)) & Chr(13) & Chr(10) & "Range: " & gintDataSkillRange(3) & Chr(13) & Chr(10) & "Radius: " & gintDataSkillRadius(3) & Chr(13) & Chr(10) & "Inflicts " & gintDataSkillDmg(3) + (gintDataSkillDmgLvl(3) * gintSkill(3)) & " Poison Damage.")
+            ToolTip.SetToolTip(btnPoisonStrike, "Level: " & gintSkill(3) & vbCrLf & "Mana Cost: " & gintDataSkillMana(3) + (gintDataSkillManaLvl(3) * gintSkill(3)) & vbCrLf & "Range: " & gintDataSkillRange(3) & vbCrLf & "Radius: " & gintDataSkillRadius(3) & vbCrLf & "Inflicts " & gintDataSkillDmg(3) + (gintDataSkillDmgLvl(3) * gintSkill(3)) & " Poison Damage.")
         End If
 
         If gintSkill(4) > 0 Then
             btnFireball.Visible = True
-            ToolTip.SetToolTip(btnFireball, "Level: " & gintSkill(4) & Chr(13) & Chr(10) & "Mana Cost: " & gintDataSkillMana(4) + (gintDataSkillManaLvl(4) * gintSkill(4)) & Chr(13) & Chr(10) & "Range: " & gintDataSkillRange(4) & Chr(13) & Chr(10) & "Radius: " & gintDataSkillRadius(4) & Chr(13) & Chr(10) & "Inflicts " & gintDataSkillDmg(4) + (gintDataSkillDmgLvl(4) * gintSkill(4)) & " Fire Damage.")
+            ToolTip.SetToolTip(btnFireball, "Level: " & gintSkill(4) & vbCrLf & "Mana Cost: " & gintDataSkillMana(4) + (gintDataSkillManaLvl(4) * gintSkill(4)) & vbCrLf & "Range: " & gintDataSkillRange(4) & vbCrLf & "Radius: " & gintDataSkillRadius(4) & vbCrLf & "Inflicts " & gintDataSkillDmg(4) + (gintDataSkillDmgLvl(4) * gintSkill(4)) & " Fire Damage.")
         End If
 
         If gintSkill(6) > 0 Then
             btnCloak.Visible = True
-            ToolTip.SetToolTip(btnCloak, "Level: " & gintSkill(6) & Chr(13) & Chr(10) & "Mana Cost: " & gintDataSkillMana(6) + (gintDataSkillManaLvl(6) * gintSkill(6)) & Chr(13) & Chr(10) & "Range: " & gintDataSkillRange(6) & Chr(13) & Chr(10) & "Radius: " & gintDataSkillRadius(6) & Chr(13) & Chr(10) & "Become Invisible for " & gintDataSkillMagicNum(6) + (gintDataSkillMagicNumLvl(6) * gintSkill(6)) & " Turns.")
+            ToolTip.SetToolTip(btnCloak, "Level: " & gintSkill(6) & vbCrLf & "Mana Cost: " & gintDataSkillMana(6) + (gintDataSkillManaLvl(6) * gintSkill(6)) & vbCrLf & "Range: " & gintDataSkillRange(6) & vbCrLf & "Radius: " & gintDataSkillRadius(6) & vbCrLf & "Become Invisible for " & gintDataSkillMagicNum(6) + (gintDataSkillMagicNumLvl(6) * gintSkill(6)) & " Turns.")
         End If
 
         If gintSkill(7) > 0 Then
             btnIceBlast.Visible = True
-            ToolTip.SetToolTip(btnIceBlast, "Level: " & gintSkill(7) & Chr(13) & Chr(10) & "Mana Cost: " & gintDataSkillMana(7) + (gintDataSkillManaLvl(7) * gintSkill(7)) & Chr(13) & Chr(10) & "Range: " & gintDataSkillRange(7) & Chr(13) & Chr(10) & "Radius: " & gintDataSkillRadius(7) & Chr(13) & Chr(10) & "Inflicts " & gintDataSkillDmg(7) + (gintDataSkillDmgLvl(7) * gintSkill(7)) & " Ice Damage.")
+            ToolTip.SetToolTip(btnIceBlast, "Level: " & gintSkill(7) & vbCrLf & "Mana Cost: " & gintDataSkillMana(7) + (gintDataSkillManaLvl(7) * gintSkill(7)) & vbCrLf & "Range: " & gintDataSkillRange(7) & vbCrLf & "Radius: " & gintDataSkillRadius(7) & vbCrLf & "Inflicts " & gintDataSkillDmg(7) + (gintDataSkillDmgLvl(7) * gintSkill(7)) & " Ice Damage.")
         End If
 
         If gintSkill(8) > 0 Then
             btnHeal.Visible = True
-            ToolTip.SetToolTip(btnHeal, "Level: " & gintSkill(8) & Chr(13) & Chr(10) & "Mana Cost: " & gintDataSkillMana(8) + (gintDataSkillManaLvl(8) * gintSkill(8)) & Chr(13) & Chr(10) & "Range: " & gintDataSkillRange(8) & Chr(13) & Chr(10) & "Radius: " & gintDataSkillRadius(8) & Chr(13) & Chr(10) & "Restore " & gintDataSkillMagicNum(8) + (gintDataSkillMagicNumLvl(8) * gintSkill(8)) & " Life.")
+            ToolTip.SetToolTip(btnHeal, "Level: " & gintSkill(8) & vbCrLf & "Mana Cost: " & gintDataSkillMana(8) + (gintDataSkillManaLvl(8) * gintSkill(8)) & vbCrLf & "Range: " & gintDataSkillRange(8) & vbCrLf & "Radius: " & gintDataSkillRadius(8) & vbCrLf & "Restore " & gintDataSkillMagicNum(8) + (gintDataSkillMagicNumLvl(8) * gintSkill(8)) & " Life.")
         End If
 
         If gintSkill(9) > 0 Then
             btnLitBall.Visible = True
-            ToolTip.SetToolTip(btnLitBall, "Level: " & gintSkill(9) & Chr(13) & Chr(10) & "Mana Cost: " & gintDataSkillMana(9) + (gintDataSkillManaLvl(9) * gintSkill(9)) & Chr(13) & Chr(10) & "Range: " & gintDataSkillRange(9) & Chr(13) & Chr(10) & "Radius: " & gintDataSkillRadius(9) & Chr(13) & Chr(10) & "Inflicts " & gintDataSkillDmg(9) + (gintDataSkillDmgLvl(9) * gintSkill(9)) & " Lightning Damage.")
+            ToolTip.SetToolTip(btnLitBall, "Level: " & gintSkill(9) & vbCrLf & "Mana Cost: " & gintDataSkillMana(9) + (gintDataSkillManaLvl(9) * gintSkill(9)) & vbCrLf & "Range: " & gintDataSkillRange(9) & vbCrLf & "Radius: " & gintDataSkillRadius(9) & vbCrLf & "Inflicts " & gintDataSkillDmg(9) + (gintDataSkillDmgLvl(9) * gintSkill(9)) & " Lightning Damage.")
         End If
 
         If gintSkill(13) > 0 Then
             btnFireBomb.Visible = True
-            ToolTip.SetToolTip(btnFireBomb, "Level: " & gintSkill(13) & Chr(13) & Chr(10) & "Mana Cost: " & gintDataSkillMana(13) + (gintDataSkillManaLvl(13) * gintSkill(13)) & Chr(13) & Chr(10) & "Range: " & gintDataSkillRange(13) & Chr(13) & Chr(10) & "Radius: " & gintDataSkillRadius(13) & Chr(13) & Chr(10) & "Inflicts " & gintDataSkillDmg(13) + (gintDataSkillDmgLvl(13) * gintSkill(13)) & " Fire Damage.")
+            ToolTip.SetToolTip(btnFireBomb, "Level: " & gintSkill(13) & vbCrLf & "Mana Cost: " & gintDataSkillMana(13) + (gintDataSkillManaLvl(13) * gintSkill(13)) & vbCrLf & "Range: " & gintDataSkillRange(13) & vbCrLf & "Radius: " & gintDataSkillRadius(13) & vbCrLf & "Inflicts " & gintDataSkillDmg(13) + (gintDataSkillDmgLvl(13) * gintSkill(13)) & " Fire Damage.")
         End If
 
 
@@ -128,92 +128,92 @@ Public Class frmAction
             btnSlow.Visible = True
             ' The one-point movement loss is fixed text. Only the number of turns comes from the
             ' data.
-            ToolTip.SetToolTip(btnSlow, "Level: " & gintSkill(14) & Chr(13) & Chr(10) & "Mana Cost: " & gintDataSkillMana(14) + (gintDataSkillManaLvl(14) * gintSkill(14)) & Chr(13) & Chr(10) & "Range: " & gintDataSkillRange(14) & Chr(13) & Chr(10) & "Radius: " & gintDataSkillRadius(14) & Chr(13) & Chr(10) & "Target Loses 1 Movement Point for " & gintDataSkillMagicNum(14) + (gintDataSkillMagicNumLvl(14) * gintSkill(14)) & " Turns.")
+            ToolTip.SetToolTip(btnSlow, "Level: " & gintSkill(14) & vbCrLf & "Mana Cost: " & gintDataSkillMana(14) + (gintDataSkillManaLvl(14) * gintSkill(14)) & vbCrLf & "Range: " & gintDataSkillRange(14) & vbCrLf & "Radius: " & gintDataSkillRadius(14) & vbCrLf & "Target Loses 1 Movement Point for " & gintDataSkillMagicNum(14) + (gintDataSkillMagicNumLvl(14) * gintSkill(14)) & " Turns.")
         End If
 
         If gintSkill(15) > 0 Then
             btnMute.Visible = True
-            ToolTip.SetToolTip(btnMute, "Level: " & gintSkill(15) & Chr(13) & Chr(10) & "Mana Cost: " & gintDataSkillMana(15) + (gintDataSkillManaLvl(15) * gintSkill(15)) & Chr(13) & Chr(10) & "Range: " & gintDataSkillRange(15) & Chr(13) & Chr(10) & "Radius: " & gintDataSkillRadius(15) & Chr(13) & Chr(10) & "Target Cannot Use Skills for " & gintDataSkillMagicNum(15) + (gintDataSkillMagicNumLvl(15) * gintSkill(15)) & " Turns.")
+            ToolTip.SetToolTip(btnMute, "Level: " & gintSkill(15) & vbCrLf & "Mana Cost: " & gintDataSkillMana(15) + (gintDataSkillManaLvl(15) * gintSkill(15)) & vbCrLf & "Range: " & gintDataSkillRange(15) & vbCrLf & "Radius: " & gintDataSkillRadius(15) & vbCrLf & "Target Cannot Use Skills for " & gintDataSkillMagicNum(15) + (gintDataSkillMagicNumLvl(15) * gintSkill(15)) & " Turns.")
         End If
 
         If gintSkill(16) > 0 Then
             btnDrain.Visible = True
-            ToolTip.SetToolTip(btnDrain, "Level: " & gintSkill(16) & Chr(13) & Chr(10) & "Mana Cost: " & gintDataSkillMana(16) + (gintDataSkillManaLvl(16) * gintSkill(16)) & Chr(13) & Chr(10) & "Range: " & gintDataSkillRange(16) & Chr(13) & Chr(10) & "Radius: " & gintDataSkillRadius(16) & Chr(13) & Chr(10) & "Steal " & gintDataSkillMagicNum(16) + (gintDataSkillMagicNumLvl(16) * gintSkill(16)) & " Mana.")
+            ToolTip.SetToolTip(btnDrain, "Level: " & gintSkill(16) & vbCrLf & "Mana Cost: " & gintDataSkillMana(16) + (gintDataSkillManaLvl(16) * gintSkill(16)) & vbCrLf & "Range: " & gintDataSkillRange(16) & vbCrLf & "Radius: " & gintDataSkillRadius(16) & vbCrLf & "Steal " & gintDataSkillMagicNum(16) + (gintDataSkillMagicNumLvl(16) * gintSkill(16)) & " Mana.")
         End If
 
         If gintSkill(17) > 0 Then
             btnDoom.Visible = True
             ' Skills 17, 23 and 29 share this layout and differ only in the creature named in the
             ' last line.
-            ToolTip.SetToolTip(btnDoom, "Level: " & gintSkill(17) & Chr(13) & Chr(10) & "Mana Cost: " & gintDataSkillMana(17) + (gintDataSkillManaLvl(17) * gintSkill(17)) & Chr(13) & Chr(10) & "Range: " & gintDataSkillRange(17) & Chr(13) & Chr(10) & "Radius: " & gintDataSkillRadius(17) & Chr(13) & Chr(10) & "Inflicts " & gintDataSkillDmg(17) + (gintDataSkillDmgLvl(17) * gintSkill(17)) & " Damage." & Chr(13) & Chr(10) & "If target dies, a Bone Warrior is raised to serve you.")
+            ToolTip.SetToolTip(btnDoom, "Level: " & gintSkill(17) & vbCrLf & "Mana Cost: " & gintDataSkillMana(17) + (gintDataSkillManaLvl(17) * gintSkill(17)) & vbCrLf & "Range: " & gintDataSkillRange(17) & vbCrLf & "Radius: " & gintDataSkillRadius(17) & vbCrLf & "Inflicts " & gintDataSkillDmg(17) + (gintDataSkillDmgLvl(17) * gintSkill(17)) & " Damage." & vbCrLf & "If target dies, a Bone Warrior is raised to serve you.")
         End If
 
         If gintSkill(18) > 0 Then
             btnBlizzard.Visible = True
-            ToolTip.SetToolTip(btnBlizzard, "Level: " & gintSkill(18) & Chr(13) & Chr(10) & "Mana Cost: " & gintDataSkillMana(18) + (gintDataSkillManaLvl(18) * gintSkill(18)) & Chr(13) & Chr(10) & "Range: " & gintDataSkillRange(18) & Chr(13) & Chr(10) & "Radius: " & gintDataSkillRadius(18) & Chr(13) & Chr(10) & "Inflicts " & gintDataSkillDmg(18) + (gintDataSkillDmgLvl(18) * gintSkill(18)) & " Ice Damage.")
+            ToolTip.SetToolTip(btnBlizzard, "Level: " & gintSkill(18) & vbCrLf & "Mana Cost: " & gintDataSkillMana(18) + (gintDataSkillManaLvl(18) * gintSkill(18)) & vbCrLf & "Range: " & gintDataSkillRange(18) & vbCrLf & "Radius: " & gintDataSkillRadius(18) & vbCrLf & "Inflicts " & gintDataSkillDmg(18) + (gintDataSkillDmgLvl(18) * gintSkill(18)) & " Ice Damage.")
         End If
 
         If gintSkill(19) > 0 Then
             btnEnergyNova.Visible = True
-            ToolTip.SetToolTip(btnEnergyNova, "Level: " & gintSkill(19) & Chr(13) & Chr(10) & "Mana Cost: " & gintDataSkillMana(19) + (gintDataSkillManaLvl(19) * gintSkill(19)) & Chr(13) & Chr(10) & "Range: " & gintDataSkillRange(19) & Chr(13) & Chr(10) & "Radius: " & gintDataSkillRadius(19) & Chr(13) & Chr(10) & "Inflicts " & gintDataSkillDmg(19) + (gintDataSkillDmgLvl(19) * gintSkill(19)) & " Lightning Damage.")
+            ToolTip.SetToolTip(btnEnergyNova, "Level: " & gintSkill(19) & vbCrLf & "Mana Cost: " & gintDataSkillMana(19) + (gintDataSkillManaLvl(19) * gintSkill(19)) & vbCrLf & "Range: " & gintDataSkillRange(19) & vbCrLf & "Radius: " & gintDataSkillRadius(19) & vbCrLf & "Inflicts " & gintDataSkillDmg(19) + (gintDataSkillDmgLvl(19) * gintSkill(19)) & " Lightning Damage.")
         End If
 
         If gintSkill(21) > 0 Then
             btnCripple.Visible = True
             ' The three-turn duration is fixed text. The data supplies only the percentage.
-            ToolTip.SetToolTip(btnCripple, "Level: " & gintSkill(21) & Chr(13) & Chr(10) & "Mana Cost: " & gintDataSkillMana(21) + (gintDataSkillManaLvl(21) * gintSkill(21)) & Chr(13) & Chr(10) & "Range: " & gintDataSkillRange(21) & Chr(13) & Chr(10) & "Radius: " & gintDataSkillRadius(21) & Chr(13) & Chr(10) & "Target Loses 1 Movement Point and Deals " & gintDataSkillMagicNum(21) + (gintDataSkillMagicNumLvl(21) * gintSkill(21)) & "% Less Damage for 3 Turns.")
+            ToolTip.SetToolTip(btnCripple, "Level: " & gintSkill(21) & vbCrLf & "Mana Cost: " & gintDataSkillMana(21) + (gintDataSkillManaLvl(21) * gintSkill(21)) & vbCrLf & "Range: " & gintDataSkillRange(21) & vbCrLf & "Radius: " & gintDataSkillRadius(21) & vbCrLf & "Target Loses 1 Movement Point and Deals " & gintDataSkillMagicNum(21) + (gintDataSkillMagicNumLvl(21) * gintSkill(21)) & "% Less Damage for 3 Turns.")
         End If
 
         If gintSkill(22) > 0 Then
             btnCharm.Visible = True
-            ToolTip.SetToolTip(btnCharm, "Level: " & gintSkill(22) & Chr(13) & Chr(10) & "Mana Cost: " & gintDataSkillMana(22) + (gintDataSkillManaLvl(22) * gintSkill(22)) & Chr(13) & Chr(10) & "Range: " & gintDataSkillRange(22) & Chr(13) & Chr(10) & "Radius: " & gintDataSkillRadius(22) & Chr(13) & Chr(10) & "Target Becomes Confused for " & gintDataSkillMagicNum(22) + (gintDataSkillMagicNumLvl(22) * gintSkill(22)) & " Turns.")
+            ToolTip.SetToolTip(btnCharm, "Level: " & gintSkill(22) & vbCrLf & "Mana Cost: " & gintDataSkillMana(22) + (gintDataSkillManaLvl(22) * gintSkill(22)) & vbCrLf & "Range: " & gintDataSkillRange(22) & vbCrLf & "Radius: " & gintDataSkillRadius(22) & vbCrLf & "Target Becomes Confused for " & gintDataSkillMagicNum(22) + (gintDataSkillMagicNumLvl(22) * gintSkill(22)) & " Turns.")
         End If
 
         If gintSkill(23) > 0 Then
             btnDeathCapture.Visible = True
-            ToolTip.SetToolTip(btnDeathCapture, "Level: " & gintSkill(23) & Chr(13) & Chr(10) & "Mana Cost: " & gintDataSkillMana(23) + (gintDataSkillManaLvl(23) * gintSkill(23)) & Chr(13) & Chr(10) & "Range: " & gintDataSkillRange(23) & Chr(13) & Chr(10) & "Radius: " & gintDataSkillRadius(23) & Chr(13) & Chr(10) & "Inflicts " & gintDataSkillDmg(23) + (gintDataSkillDmgLvl(23) * gintSkill(23)) & " Damage." & Chr(13) & Chr(10) & "If target dies, a Zombie is raised to serve you.")
+            ToolTip.SetToolTip(btnDeathCapture, "Level: " & gintSkill(23) & vbCrLf & "Mana Cost: " & gintDataSkillMana(23) + (gintDataSkillManaLvl(23) * gintSkill(23)) & vbCrLf & "Range: " & gintDataSkillRange(23) & vbCrLf & "Radius: " & gintDataSkillRadius(23) & vbCrLf & "Inflicts " & gintDataSkillDmg(23) + (gintDataSkillDmgLvl(23) * gintSkill(23)) & " Damage." & vbCrLf & "If target dies, a Zombie is raised to serve you.")
         End If
 
         If gintSkill(24) > 0 Then
             btnElements.Visible = True
-            ToolTip.SetToolTip(btnElements, "Level: " & gintSkill(24) & Chr(13) & Chr(10) & "Mana Cost: " & gintDataSkillMana(24) + (gintDataSkillManaLvl(24) * gintSkill(24)) & Chr(13) & Chr(10) & "Range: " & gintDataSkillRange(24) & Chr(13) & Chr(10) & "Radius: " & gintDataSkillRadius(24) & Chr(13) & Chr(10) & "Inflicts " & gintDataSkillDmg(24) + (gintDataSkillDmgLvl(24) * gintSkill(24)) & " Elemental Damage.")
+            ToolTip.SetToolTip(btnElements, "Level: " & gintSkill(24) & vbCrLf & "Mana Cost: " & gintDataSkillMana(24) + (gintDataSkillManaLvl(24) * gintSkill(24)) & vbCrLf & "Range: " & gintDataSkillRange(24) & vbCrLf & "Radius: " & gintDataSkillRadius(24) & vbCrLf & "Inflicts " & gintDataSkillDmg(24) + (gintDataSkillDmgLvl(24) * gintSkill(24)) & " Elemental Damage.")
         End If
 
         If gintSkill(25) > 0 Then
             btnHaste.Visible = True
-            ToolTip.SetToolTip(btnHaste, "Level: " & gintSkill(25) & Chr(13) & Chr(10) & "Mana Cost: " & gintDataSkillMana(25) + (gintDataSkillManaLvl(25) * gintSkill(25)) & Chr(13) & Chr(10) & "Range: " & gintDataSkillRange(25) & Chr(13) & Chr(10) & "Radius: " & gintDataSkillRadius(25) & Chr(13) & Chr(10) & "Receive 1 Extra Movement Point for " & gintDataSkillMagicNum(25) + (gintDataSkillMagicNumLvl(25) * gintSkill(25)) & " Turns.")
+            ToolTip.SetToolTip(btnHaste, "Level: " & gintSkill(25) & vbCrLf & "Mana Cost: " & gintDataSkillMana(25) + (gintDataSkillManaLvl(25) * gintSkill(25)) & vbCrLf & "Range: " & gintDataSkillRange(25) & vbCrLf & "Radius: " & gintDataSkillRadius(25) & vbCrLf & "Receive 1 Extra Movement Point for " & gintDataSkillMagicNum(25) + (gintDataSkillMagicNumLvl(25) * gintSkill(25)) & " Turns.")
         End If
 
         If gintSkill(27) > 0 Then
             btnRegen.Visible = True
-            ToolTip.SetToolTip(btnRegen, "Level: " & gintSkill(27) & Chr(13) & Chr(10) & "Mana Cost: " & gintDataSkillMana(27) + (gintDataSkillManaLvl(27) * gintSkill(27)) & Chr(13) & Chr(10) & "Range: " & gintDataSkillRange(27) & Chr(13) & Chr(10) & "Radius: " & gintDataSkillRadius(27) & Chr(13) & Chr(10) & "Regain " & gintDataSkillMagicNum(27) + (gintDataSkillMagicNumLvl(27) * gintSkill(27)) & " Life Per Turn.")
+            ToolTip.SetToolTip(btnRegen, "Level: " & gintSkill(27) & vbCrLf & "Mana Cost: " & gintDataSkillMana(27) + (gintDataSkillManaLvl(27) * gintSkill(27)) & vbCrLf & "Range: " & gintDataSkillRange(27) & vbCrLf & "Radius: " & gintDataSkillRadius(27) & vbCrLf & "Regain " & gintDataSkillMagicNum(27) + (gintDataSkillMagicNumLvl(27) * gintSkill(27)) & " Life Per Turn.")
         End If
 
         If gintSkill(28) > 0 Then
             btnWill.Visible = True
-            ToolTip.SetToolTip(btnWill, "Level: " & gintSkill(28) & Chr(13) & Chr(10) & "Mana Cost: " & gintDataSkillMana(28) + (gintDataSkillManaLvl(28) * gintSkill(28)) & Chr(13) & Chr(10) & "Range: " & gintDataSkillRange(28) & Chr(13) & Chr(10) & "Radius: " & gintDataSkillRadius(28) & Chr(13) & Chr(10) & "Regain " & gintDataSkillMagicNum(28) + (gintDataSkillMagicNumLvl(28) * gintSkill(28)) & " Mana Per Turn.")
+            ToolTip.SetToolTip(btnWill, "Level: " & gintSkill(28) & vbCrLf & "Mana Cost: " & gintDataSkillMana(28) + (gintDataSkillManaLvl(28) * gintSkill(28)) & vbCrLf & "Range: " & gintDataSkillRange(28) & vbCrLf & "Radius: " & gintDataSkillRadius(28) & vbCrLf & "Regain " & gintDataSkillMagicNum(28) + (gintDataSkillMagicNumLvl(28) * gintSkill(28)) & " Mana Per Turn.")
         End If
 
         If gintSkill(29) > 0 Then
             btnSkeleton.Visible = True
-            ToolTip.SetToolTip(btnSkeleton, "Level: " & gintSkill(29) & Chr(13) & Chr(10) & "Mana Cost: " & gintDataSkillMana(29) + (gintDataSkillManaLvl(29) * gintSkill(29)) & Chr(13) & Chr(10) & "Range: " & gintDataSkillRange(29) & Chr(13) & Chr(10) & "Radius: " & gintDataSkillRadius(29) & Chr(13) & Chr(10) & "Inflicts " & gintDataSkillDmg(29) + (gintDataSkillDmgLvl(29) * gintSkill(29)) & " Damage." & Chr(13) & Chr(10) & "If target dies, a Skeleton is raised to serve you.")
+            ToolTip.SetToolTip(btnSkeleton, "Level: " & gintSkill(29) & vbCrLf & "Mana Cost: " & gintDataSkillMana(29) + (gintDataSkillManaLvl(29) * gintSkill(29)) & vbCrLf & "Range: " & gintDataSkillRange(29) & vbCrLf & "Radius: " & gintDataSkillRadius(29) & vbCrLf & "Inflicts " & gintDataSkillDmg(29) + (gintDataSkillDmgLvl(29) * gintSkill(29)) & " Damage." & vbCrLf & "If target dies, a Skeleton is raised to serve you.")
         End If
 
         If gintSkill(30) > 0 Then
             btnTeleport.Visible = True
             ' Teleport shows no effect number, so its Dmg and MagicNum fields are read but not
             ' displayed.
-            ToolTip.SetToolTip(btnTeleport, "Level: " & gintSkill(30) & Chr(13) & Chr(10) & "Mana Cost: " & gintDataSkillMana(30) + (gintDataSkillManaLvl(30) * gintSkill(30)) & Chr(13) & Chr(10) & "Range: " & gintDataSkillRange(30) & Chr(13) & Chr(10) & "Radius: " & gintDataSkillRadius(30) & Chr(13) & Chr(10) & "Instantly Move Across the Screen.")
+            ToolTip.SetToolTip(btnTeleport, "Level: " & gintSkill(30) & vbCrLf & "Mana Cost: " & gintDataSkillMana(30) + (gintDataSkillManaLvl(30) * gintSkill(30)) & vbCrLf & "Range: " & gintDataSkillRange(30) & vbCrLf & "Radius: " & gintDataSkillRadius(30) & vbCrLf & "Instantly Move Across the Screen.")
         End If
 
         If gintSkill(31) > 0 Then
             btnMagicShield.Visible = True
-            ToolTip.SetToolTip(btnMagicShield, "Level: " & gintSkill(31) & Chr(13) & Chr(10) & "Mana Cost: " & gintDataSkillMana(31) + (gintDataSkillManaLvl(31) * gintSkill(31)) & Chr(13) & Chr(10) & "Range: " & gintDataSkillRange(31) & Chr(13) & Chr(10) & "Radius: " & gintDataSkillRadius(31) & Chr(13) & Chr(10) & "Gain " & gintDataSkillMagicNum(31) + (gintDataSkillMagicNumLvl(31) * gintSkill(31)) & " Elemental Resistance.")
+            ToolTip.SetToolTip(btnMagicShield, "Level: " & gintSkill(31) & vbCrLf & "Mana Cost: " & gintDataSkillMana(31) + (gintDataSkillManaLvl(31) * gintSkill(31)) & vbCrLf & "Range: " & gintDataSkillRange(31) & vbCrLf & "Radius: " & gintDataSkillRadius(31) & vbCrLf & "Gain " & gintDataSkillMagicNum(31) + (gintDataSkillMagicNumLvl(31) * gintSkill(31)) & " Elemental Resistance.")
         End If
 
         If gintSkill(32) > 0 Then
             btnGuardian.Visible = True
-            ToolTip.SetToolTip(btnGuardian, "Level: " & gintSkill(32) & Chr(13) & Chr(10) & "Mana Cost: " & gintDataSkillMana(32) + (gintDataSkillManaLvl(32) * gintSkill(32)) & Chr(13) & Chr(10) & "Range: " & gintDataSkillRange(32) & Chr(13) & Chr(10) & "Radius: " & gintDataSkillRadius(32) & Chr(13) & Chr(10) & "Gain " & gintDataSkillMagicNum(32) + (gintDataSkillMagicNumLvl(32) * gintSkill(32)) & " Physical Asborption.")
+            ToolTip.SetToolTip(btnGuardian, "Level: " & gintSkill(32) & vbCrLf & "Mana Cost: " & gintDataSkillMana(32) + (gintDataSkillManaLvl(32) * gintSkill(32)) & vbCrLf & "Range: " & gintDataSkillRange(32) & vbCrLf & "Radius: " & gintDataSkillRadius(32) & vbCrLf & "Gain " & gintDataSkillMagicNum(32) + (gintDataSkillMagicNumLvl(32) * gintSkill(32)) & " Physical Asborption.")
         End If
 
     End Sub

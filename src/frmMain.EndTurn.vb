@@ -1170,7 +1170,7 @@ Partial Public Class frmMain
                                                 Next j
                                                 gstrRace = "Vampire"
                                                 gintLife = gintMaxLife
-                                                MessageBox.Show(gstrMonsterName(mon) & " has killed you. Your body falls onto the cold floor below." & Chr(13) + Chr(10) & "But soon you rise again. You feel a darkness in you as you stand." & Chr(13) + Chr(10) & "Do you have the will to fight it off?" & Chr(13) + Chr(10) & Chr(13) + Chr(10) & gstrMonsterName(mon) & ": Join us in killing these foolish humans...", "You have been slain!")
+                                                MessageBox.Show(gstrMonsterName(mon) & " has killed you. Your body falls onto the cold floor below." & vbCrLf & "But soon you rise again. You feel a darkness in you as you stand." & vbCrLf & "Do you have the will to fight it off?" & vbCrLf & vbCrLf & gstrMonsterName(mon) & ": Join us in killing these foolish humans...", "You have been slain!")
                                             ElseIf gstrMonsterName(mon) = "Werewolf" Or gstrMonsterName(mon) = "Greater Werewolf" Then
                                                 For j = 1 To 50
                                                     If gstrMonsterName(j) <> "" And gintMonsterHostile(j) = 1 Then gintMonsterHostile(j) = 2
@@ -1188,7 +1188,7 @@ Partial Public Class frmMain
                                                 gstrArmor = "Werewolf Hide"
                                                 gstrHelmet = ""
                                                 gstrShield = ""
-                                                MessageBox.Show(gstrMonsterName(mon) & " has killed you. Your body falls onto the cold floor below." & Chr(13) + Chr(10) & "Soon your body's form begin to become disfigured and hair sprouts all over you." & Chr(13) + Chr(10) & "You lose all sense of humanity. The hunt is all that matters..." & Chr(13) + Chr(10) & Chr(13) + Chr(10) & gstrMonsterName(mon) & " growls at you and sniffs the air for more prey...", "You have been slain!")
+                                                MessageBox.Show(gstrMonsterName(mon) & " has killed you. Your body falls onto the cold floor below." & vbCrLf & "Soon your body's form begin to become disfigured and hair sprouts all over you." & vbCrLf & "You lose all sense of humanity. The hunt is all that matters..." & vbCrLf & vbCrLf & gstrMonsterName(mon) & " growls at you and sniffs the air for more prey...", "You have been slain!")
                                                 mnuGameFloor.Enabled = True
                                             Else
                                                 ' Any other killer shows the modal game-over dialog,
@@ -1503,7 +1503,7 @@ Partial Public Class frmMain
                                                 Next j
                                                 gstrRace = "Vampire"
                                                 gintLife = gintMaxLife
-                                                MessageBox.Show(gstrMonsterName(mon) & " has killed you. Your body falls onto the cold floor below." & Chr(13) + Chr(10) & "But soon you rise again. You feel a darkness in you as you stand." & Chr(13) + Chr(10) & "Do you have the will to fight it off?" & Chr(13) + Chr(10) & Chr(13) + Chr(10) & gstrMonsterName(mon) & ": Join us in killing these foolish humans...", "You have been slain!")
+                                                MessageBox.Show(gstrMonsterName(mon) & " has killed you. Your body falls onto the cold floor below." & vbCrLf & "But soon you rise again. You feel a darkness in you as you stand." & vbCrLf & "Do you have the will to fight it off?" & vbCrLf & vbCrLf & gstrMonsterName(mon) & ": Join us in killing these foolish humans...", "You have been slain!")
                                             Else
                                                 frmGameOver.ShowDialog()
                                                 StartGame()
@@ -1781,7 +1781,7 @@ Partial Public Class frmMain
                                         gstrArmor = "Bone Armor"
                                         gstrHelmet = ""
                                         gstrShield = ""
-                                        MessageBox.Show(gstrMonsterName(mon) & " has killed you. Your body falls onto the cold floor below." & Chr(13) + Chr(10) & "Your flesh quickly melts away as dark energies twist you into a mindless skeletal warrior." & Chr(13) + Chr(10) & "You stand and await something to attack." & Chr(13) + Chr(10) & Chr(13) + Chr(10) & gstrMonsterName(mon) & ": Another fool for our demonic army...", "You have been slain!")
+                                        MessageBox.Show(gstrMonsterName(mon) & " has killed you. Your body falls onto the cold floor below." & vbCrLf & "Your flesh quickly melts away as dark energies twist you into a mindless skeletal warrior." & vbCrLf & "You stand and await something to attack." & vbCrLf & vbCrLf & gstrMonsterName(mon) & ": Another fool for our demonic army...", "You have been slain!")
                                         mnuGameFloor.Enabled = True
                                     ElseIf gstrMonsterSkill(mon) = "DeathCapture" Then
                                         For j = 1 To 50
@@ -1800,7 +1800,7 @@ Partial Public Class frmMain
                                         gstrArmor = "Rotten Flesh"
                                         gstrHelmet = ""
                                         gstrShield = ""
-                                        MessageBox.Show(gstrMonsterName(mon) & " has killed you. Your body falls onto the cold floor below." & Chr(13) + Chr(10) & "Your fallen body quickly mutates into a hideous oozing zombie." & Chr(13) + Chr(10) & "You stand and await something to attack." & Chr(13) + Chr(10) & Chr(13) + Chr(10) & gstrMonsterName(mon) & ": Another fool for our demonic army...", "You have been slain!")
+                                        MessageBox.Show(gstrMonsterName(mon) & " has killed you. Your body falls onto the cold floor below." & vbCrLf & "Your fallen body quickly mutates into a hideous oozing zombie." & vbCrLf & "You stand and await something to attack." & vbCrLf & vbCrLf & gstrMonsterName(mon) & ": Another fool for our demonic army...", "You have been slain!")
                                         mnuGameFloor.Enabled = True
                                     ElseIf gstrMonsterSkill(mon) = "DemonicCharge" Then
                                         For j = 1 To 50
@@ -1827,8 +1827,8 @@ Partial Public Class frmMain
                                             gintSkill(22) = gintSkill(22) + 1
                                         End If
                                         gintLife = gintMaxLife
-                                        If gstrSex = "M" Then MessageBox.Show(gstrMonsterName(mon) & " has killed you." & Chr(13) + Chr(10) & "Powerful demonic energies twist your body into that of a Tormenter." & Chr(13) + Chr(10) & "Your eyes glow red and your mind fills with thoughts of slaughtering all who would oppose the demonic hordes." & Chr(13) + Chr(10) & Chr(13) + Chr(10) & gstrMonsterName(mon) & ": You shall now serve me. Go and spread torment to all foolish enough to stand against us.", "You have been slain!")
-                                        If gstrSex = "F" Then MessageBox.Show(gstrMonsterName(mon) & " has killed you." & Chr(13) + Chr(10) & "Powerful demonic energies twist your body into that of a Succubus." & Chr(13) + Chr(10) & "Your wings hover you off the floor as you glance around the chamber looking for foolish men to seduce and murder." & Chr(13) + Chr(10) & Chr(13) + Chr(10) & gstrMonsterName(mon) & ": You shall now serve me. Go and spread your manipulation amongst all those feebleminded.", "You have been slain!")
+                                        If gstrSex = "M" Then MessageBox.Show(gstrMonsterName(mon) & " has killed you." & vbCrLf & "Powerful demonic energies twist your body into that of a Tormenter." & vbCrLf & "Your eyes glow red and your mind fills with thoughts of slaughtering all who would oppose the demonic hordes." & vbCrLf & vbCrLf & gstrMonsterName(mon) & ": You shall now serve me. Go and spread torment to all foolish enough to stand against us.", "You have been slain!")
+                                        If gstrSex = "F" Then MessageBox.Show(gstrMonsterName(mon) & " has killed you." & vbCrLf & "Powerful demonic energies twist your body into that of a Succubus." & vbCrLf & "Your wings hover you off the floor as you glance around the chamber looking for foolish men to seduce and murder." & vbCrLf & vbCrLf & gstrMonsterName(mon) & ": You shall now serve me. Go and spread your manipulation amongst all those feebleminded.", "You have been slain!")
                                         mnuGameFloor.Enabled = True
                                     Else
                                         frmGameOver.ShowDialog()
@@ -2153,7 +2153,7 @@ Partial Public Class frmMain
             If gstrSex = "M" Then MessageBox.Show("Soft Whisper: He is a persistant one. A delicious fool.", "Evil Lurks...")
             If gstrSex = "F" Then MessageBox.Show("Soft Whisper: She is a persistant one. What fate does she deserve?", "Evil Lurks...")
             MessageBox.Show("You hear sounds of metal scraping.", "Evil Lurks...")
-            MessageBox.Show("Demonic Voice: I am the Dread Lord. I was the one who summoned all of you pathetic people here." & Chr(13) + Chr(10) & "And here you will all feed and fuel my army of darkness.", "Evil Lurks...")
+            MessageBox.Show("Demonic Voice: I am the Dread Lord. I was the one who summoned all of you pathetic people here." & vbCrLf & "And here you will all feed and fuel my army of darkness.", "Evil Lurks...")
             UpdateEquipStats()
             UpdateStats()
             LoadMap()

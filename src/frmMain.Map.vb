@@ -382,10 +382,10 @@ Partial Public Class frmMain
 					
 					' gintUsed holds a monster index into the name and hostility arrays. Hostility
 					' 1, 2 and 3 give Friendly, Unknown and Hostile. Any other value leaves the
-					' tooltip empty. Chr(13) & Chr(10) puts the status on a second line.
-					If gintMonsterHostile(gintUsed(x, y)) = 1 Then ToolTip.SetToolTip(picPictures(x, y), gstrMonsterName(gintUsed(x, y)) & Chr(13) & Chr(10) & "Friendly")
-					If gintMonsterHostile(gintUsed(x, y)) = 2 Then ToolTip.SetToolTip(picPictures(x, y), gstrMonsterName(gintUsed(x, y)) & Chr(13) & Chr(10) & "Unknown")
-					If gintMonsterHostile(gintUsed(x, y)) = 3 Then ToolTip.SetToolTip(picPictures(x, y), gstrMonsterName(gintUsed(x, y)) & Chr(13) & Chr(10) & "Hostile")
+					' tooltip empty. vbCrLf puts the status on a second line.
+					If gintMonsterHostile(gintUsed(x, y)) = 1 Then ToolTip.SetToolTip(picPictures(x, y), gstrMonsterName(gintUsed(x, y)) & vbCrLf & "Friendly")
+					If gintMonsterHostile(gintUsed(x, y)) = 2 Then ToolTip.SetToolTip(picPictures(x, y), gstrMonsterName(gintUsed(x, y)) & vbCrLf & "Unknown")
+					If gintMonsterHostile(gintUsed(x, y)) = 3 Then ToolTip.SetToolTip(picPictures(x, y), gstrMonsterName(gintUsed(x, y)) & vbCrLf & "Hostile")
 				End If
 			Next 
 		Next 

@@ -11,38 +11,37 @@ Partial Public Class frmMain
     End Sub
     Public Sub KeyboardPressing(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         Select Case e.KeyValue
-            Case 32
+            Case Keys.Space
                 btnAction_Click(sender, e)
-                'SPACE
-            Case 38 ' up
+            Case Keys.Up
                 btnUp_Click(sender, e)
-            Case 40 ' down
+            Case Keys.Down
                 btnDown_Click(sender, e)
-            Case 37 ' left 
+            Case Keys.Left
                 btnLeft_Click(sender, e)
-            Case 39 ' right
+            Case Keys.Right
                 btnRight_Click(sender, e)
-            Case 65 ' attack
+            Case Keys.A
                 btnAttack_Click(sender, e)
-            Case 83
+            Case Keys.S
                 btnSkill_Click(sender, e)
-            Case 86
+            Case Keys.V
                 btnInventory_Click(sender, e)
-            Case 87
+            Case Keys.W
                 btnWeapon_Click(sender, e)
-            Case 82
+            Case Keys.R
                 btnArmor_Click(sender, e)
-            Case 72
+            Case Keys.H
                 btnHelmet_Click(sender, e)
-            Case 68
+            Case Keys.D
                 btnShield_Click(sender, e)
-            Case 73
+            Case Keys.I
                 btnCycleItem_Click(sender, e)
-            Case 85
+            Case Keys.U
                 btnUseItem_Click(sender, e)
-            Case 88
+            Case Keys.X
                 btnDrop_Click(sender, e)
-            Case 77
+            Case Keys.M
                 btnMap_Click(sender, e)
         End Select
     End Sub
