@@ -1,5 +1,4 @@
 Option Strict On
-Imports System.IO
 
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form

@@ -1,7 +1,7 @@
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
-#Region " Start Game (StartGame) "
+#Region " Start Game "
 
     ''' <summary>
     ''' Starts a new game. Floor is set to 1 and the name, sex and difficulty are read before any
@@ -187,7 +187,7 @@ Partial Public Class frmMain
 
 #End Region
 
-#Region " Create Monsters (CreateMonster) "
+#Region " Create Monsters "
 
     ''' <summary>
     ''' Fills monster slots 1 to 10 with new monsters for the current floor and clears slots 11 to

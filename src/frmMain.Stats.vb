@@ -1,5 +1,3 @@
-Imports WindowsApplication3.modGeneral
-
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
