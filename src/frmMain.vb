@@ -99,8 +99,6 @@ Partial Public Class frmMain
     Private gintLitRes As Integer
     Private gintPoisRes As Integer
     Private gintDmgRes As Integer
-    Private gintTextType As Integer
-    Private gintTextNumber As Integer
     Private intCycleWeapon As Integer
     Private intCycleArmor As Integer
     Private intCycleHelmet As Integer

@@ -6,10 +6,6 @@ Partial Public Class frmview
     ''' btnItem20.
     ''' </summary>
     Private btnItems(20) As Button
-    ''' <summary>
-    ''' New makes a separate frmMain instance, not a reference to one already shown.
-    ''' </summary>
-    Dim frmTheMain As New frmMain
 
     'Variables
     Private strFile As String
