@@ -38,13 +38,13 @@ Partial Public Class frmInfopedia
             ' Entries are numbered from 1 and used directly as array indexes, so element 0 of the
             ' data arrays is never shown on this page.
             lblName.Text = gstrDataWeaponName(CInt(lblNumber.Text))
-            lblOne.Text = "Min Damage: " & CStr(gintDataWeaponMinDmg(CInt(lblNumber.Text)))
-            lblTwo.Text = "Max Damage: " & CStr(gintDataWeaponMaxDmg(CInt(lblNumber.Text)))
-            lblThree.Text = "Required Str: " & CStr(gintDataWeaponStr(CInt(lblNumber.Text)))
-            lblFour.Text = "Required Dex: " & CStr(gintDataWeaponDex(CInt(lblNumber.Text)))
-            lblFive.Text = "Hands: " & CStr(gintDataWeaponHands(CInt(lblNumber.Text)))
-            lblSix.Text = "Range: " & CStr(gintDataWeaponRange(CInt(lblNumber.Text)))
-            lblSeven.Text = "Level: " & CStr(gintDataWeaponLevel(CInt(lblNumber.Text)))
+            lblOne.Text = "Min Damage: " & gintDataWeaponMinDmg(CInt(lblNumber.Text))
+            lblTwo.Text = "Max Damage: " & gintDataWeaponMaxDmg(CInt(lblNumber.Text))
+            lblThree.Text = "Required Str: " & gintDataWeaponStr(CInt(lblNumber.Text))
+            lblFour.Text = "Required Dex: " & gintDataWeaponDex(CInt(lblNumber.Text))
+            lblFive.Text = "Hands: " & gintDataWeaponHands(CInt(lblNumber.Text))
+            lblSix.Text = "Range: " & gintDataWeaponRange(CInt(lblNumber.Text))
+            lblSeven.Text = "Level: " & gintDataWeaponLevel(CInt(lblNumber.Text))
             ' Weapons use all eight lines. The blank single space stops lblEight keeping text from
             ' the category shown on an earlier tick.
             lblEight.Text = " "
@@ -61,9 +61,9 @@ Partial Public Class frmInfopedia
                 lblNumber.Text = "1"
             End If
             lblName.Text = gstrDataArmorName(CInt(lblNumber.Text))
-            lblOne.Text = "Defense: " & CStr(gintDataArmorDef(CInt(lblNumber.Text)))
-            lblTwo.Text = "Required Str: " & CStr(gintDataArmorStr(CInt(lblNumber.Text)))
-            lblThree.Text = "Level: " & CStr(gintDataArmorLevel(CInt(lblNumber.Text)))
+            lblOne.Text = "Defense: " & gintDataArmorDef(CInt(lblNumber.Text))
+            lblTwo.Text = "Required Str: " & gintDataArmorStr(CInt(lblNumber.Text))
+            lblThree.Text = "Level: " & gintDataArmorLevel(CInt(lblNumber.Text))
             ' The unused lines are blanked on every tick because the labels are shared by all
             ' categories and otherwise keep the previous category's text.
             lblFour.Text = " "
@@ -82,9 +82,9 @@ Partial Public Class frmInfopedia
                 lblNumber.Text = "1"
             End If
             lblName.Text = gstrDataHelmetName(CInt(lblNumber.Text))
-            lblOne.Text = "Defense: " & CStr(gintDataHelmetDef(CInt(lblNumber.Text)))
-            lblTwo.Text = "Required Str: " & CStr(gintDataHelmetStr(CInt(lblNumber.Text)))
-            lblThree.Text = "Level: " & CStr(gintDataHelmetLevel(CInt(lblNumber.Text)))
+            lblOne.Text = "Defense: " & gintDataHelmetDef(CInt(lblNumber.Text))
+            lblTwo.Text = "Required Str: " & gintDataHelmetStr(CInt(lblNumber.Text))
+            lblThree.Text = "Level: " & gintDataHelmetLevel(CInt(lblNumber.Text))
             lblFour.Text = " "
             lblFive.Text = " "
             lblSix.Text = " "
@@ -102,10 +102,10 @@ Partial Public Class frmInfopedia
                 lblNumber.Text = "1"
             End If
             lblName.Text = gstrDataShieldName(CInt(lblNumber.Text))
-            lblOne.Text = "Defense: " & CStr(gintDataShieldDef(CInt(lblNumber.Text)))
-            lblTwo.Text = "Required Str: " & CStr(gintDataShieldStr(CInt(lblNumber.Text)))
-            lblThree.Text = "Block %: " & CStr(gintDataShieldBlock(CInt(lblNumber.Text)))
-            lblFour.Text = "Level: " & CStr(gintDataShieldLevel(CInt(lblNumber.Text)))
+            lblOne.Text = "Defense: " & gintDataShieldDef(CInt(lblNumber.Text))
+            lblTwo.Text = "Required Str: " & gintDataShieldStr(CInt(lblNumber.Text))
+            lblThree.Text = "Block %: " & gintDataShieldBlock(CInt(lblNumber.Text))
+            lblFour.Text = "Level: " & gintDataShieldLevel(CInt(lblNumber.Text))
             lblFive.Text = " "
             lblSix.Text = " "
             lblSeven.Text = " "
@@ -121,10 +121,10 @@ Partial Public Class frmInfopedia
                 lblNumber.Text = "1"
             End If
             lblName.Text = gstrDataItemName(CInt(lblNumber.Text))
-            lblOne.Text = "Restores Life: " & CStr(gintDataItemHeal(CInt(lblNumber.Text)))
-            lblTwo.Text = "Restores Mana: " & CStr(gintDataItemMana(CInt(lblNumber.Text)))
-            lblThree.Text = "Removes Illness: " & CStr(gintDataItemCure(CInt(lblNumber.Text)))
-            lblFour.Text = "Level: " & CStr(gintDataItemLevel(CInt(lblNumber.Text)))
+            lblOne.Text = "Restores Life: " & gintDataItemHeal(CInt(lblNumber.Text))
+            lblTwo.Text = "Restores Mana: " & gintDataItemMana(CInt(lblNumber.Text))
+            lblThree.Text = "Removes Illness: " & gintDataItemCure(CInt(lblNumber.Text))
+            lblFour.Text = "Level: " & gintDataItemLevel(CInt(lblNumber.Text))
             lblFive.Text = " "
             lblSix.Text = " "
             lblSeven.Text = " "
@@ -159,109 +159,109 @@ Partial Public Class frmInfopedia
             ' tests compare whole strings exactly, so a tag outside these lists leaves the line
             ' blank. At most one test matches a given tag, so the order of these lines does not
             ' change the result.
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Life" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Life2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Life3" Then lblTwo.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 1)) & " Life"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Mana" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Mana2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Mana3" Then lblTwo.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 1)) & " Mana"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Skill" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Skill2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Skill3" Then lblTwo.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 1)) & " to All Skills"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Life" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Life2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Life3" Then lblTwo.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 1) & " Life"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Mana" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Mana2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Mana3" Then lblTwo.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 1) & " Mana"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Skill" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Skill2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Skill3" Then lblTwo.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 1) & " to All Skills"
             ' Damage, defence and the four resistance tags accept variants up to 4. The other tags
             ' stop at 3, so a tag such as Life4 shows nothing.
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Dmg" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Dmg2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Dmg3" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Dmg4" Then lblTwo.Text = "Increases Damage by " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 1)) & "%"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Def" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Def2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Def3" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Def4" Then lblTwo.Text = "Increases Defense by " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 1)) & "%"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Str" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Str2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Str3" Then lblTwo.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 1)) & " Strength"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Dex" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Dex2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Dex3" Then lblTwo.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 1)) & " Dexterity"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Vit" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Vit2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Vit3" Then lblTwo.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 1)) & " Vitality"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Wis" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Wis2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Wis3" Then lblTwo.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 1)) & " Wisdom"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Cha" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Cha2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Cha3" Then lblTwo.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 1)) & " Charisma"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Dmg" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Dmg2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Dmg3" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Dmg4" Then lblTwo.Text = "Increases Damage by " & gintDataSpecialMod(CInt(lblNumber.Text), 1) & "%"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Def" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Def2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Def3" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Def4" Then lblTwo.Text = "Increases Defense by " & gintDataSpecialMod(CInt(lblNumber.Text), 1) & "%"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Str" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Str2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Str3" Then lblTwo.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 1) & " Strength"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Dex" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Dex2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Dex3" Then lblTwo.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 1) & " Dexterity"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Vit" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Vit2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Vit3" Then lblTwo.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 1) & " Vitality"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Wis" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Wis2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Wis3" Then lblTwo.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 1) & " Wisdom"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Cha" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Cha2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Cha3" Then lblTwo.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 1) & " Charisma"
             ' Movement is the only modifier printed with neither a unit nor a percent sign. For
             ' example, value 2 shows "Increases Movement by 2".
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Move" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Move2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Move3" Then lblTwo.Text = "Increases Movement by " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 1))
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Fire" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Fire2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Fire3" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Fire4" Then lblTwo.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 1)) & " Fire Resistance"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Ice" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Ice2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Ice3" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Ice4" Then lblTwo.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 1)) & " Ice Resistance"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Lit" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Lit2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Lit3" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Lit4" Then lblTwo.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 1)) & " Lightning Resistance"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Pois" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Pois2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Pois3" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Pois4" Then lblTwo.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 1)) & " Poison Resistance"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Block" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Block2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Block3" Then lblTwo.Text = "Increases Blocking by " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 1)) & "%"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Exp" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Exp2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Exp3" Then lblTwo.Text = "Increases Experience Gained by " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 1)) & "%"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Abs" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Abs2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Abs3" Then lblTwo.Text = "Absorbs " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 1)) & " Damage"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Magic" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Magic2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Magic3" Then lblTwo.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 1)) & "% Chance to Find Magic Items"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Move" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Move2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Move3" Then lblTwo.Text = "Increases Movement by " & gintDataSpecialMod(CInt(lblNumber.Text), 1)
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Fire" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Fire2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Fire3" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Fire4" Then lblTwo.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 1) & " Fire Resistance"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Ice" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Ice2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Ice3" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Ice4" Then lblTwo.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 1) & " Ice Resistance"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Lit" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Lit2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Lit3" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Lit4" Then lblTwo.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 1) & " Lightning Resistance"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Pois" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Pois2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Pois3" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Pois4" Then lblTwo.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 1) & " Poison Resistance"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Block" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Block2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Block3" Then lblTwo.Text = "Increases Blocking by " & gintDataSpecialMod(CInt(lblNumber.Text), 1) & "%"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Exp" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Exp2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Exp3" Then lblTwo.Text = "Increases Experience Gained by " & gintDataSpecialMod(CInt(lblNumber.Text), 1) & "%"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Abs" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Abs2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Abs3" Then lblTwo.Text = "Absorbs " & gintDataSpecialMod(CInt(lblNumber.Text), 1) & " Damage"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Magic" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Magic2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 1) = "Magic3" Then lblTwo.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 1) & "% Chance to Find Magic Items"
             ' Slot 2 goes to lblThree, using the same tag tests and wording as slot 1.
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Life" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Life2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Life3" Then lblThree.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 2)) & " Life"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Mana" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Mana2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Mana3" Then lblThree.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 2)) & " Mana"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Skill" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Skill2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Skill3" Then lblThree.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 2)) & " to All Skills"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Dmg" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Dmg2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Dmg3" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Dmg4" Then lblThree.Text = "Increases Damage by " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 2)) & "%"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Def" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Def2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Def3" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Def4" Then lblThree.Text = "Increases Defense by " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 2)) & "%"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Str" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Str2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Str3" Then lblThree.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 2)) & " Strength"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Dex" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Dex2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Dex3" Then lblThree.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 2)) & " Dexterity"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Vit" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Vit2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Vit3" Then lblThree.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 2)) & " Vitality"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Wis" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Wis2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Wis3" Then lblThree.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 2)) & " Wisdom"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Cha" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Cha2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Cha3" Then lblThree.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 2)) & " Charisma"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Move" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Move2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Move3" Then lblThree.Text = "Increases Movement by " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 2))
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Fire" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Fire2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Fire3" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Fire4" Then lblThree.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 2)) & " Fire Resistance"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Ice" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Ice2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Ice3" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Ice4" Then lblThree.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 2)) & " Ice Resistance"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Lit" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Lit2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Lit3" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Lit4" Then lblThree.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 2)) & " Lightning Resistance"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Pois" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Pois2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Pois3" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Pois4" Then lblThree.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 2)) & " Poison Resistance"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Block" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Block2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Block3" Then lblThree.Text = "Increases Blocking by " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 2)) & "%"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Exp" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Exp2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Exp3" Then lblThree.Text = "Increases Experience Gained by " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 2)) & "%"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Abs" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Abs2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Abs3" Then lblThree.Text = "Absorbs " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 2)) & " Damage"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Magic" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Magic2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Magic3" Then lblThree.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 2)) & "% Chance to Find Magic Items"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Life" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Life2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Life3" Then lblThree.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 2) & " Life"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Mana" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Mana2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Mana3" Then lblThree.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 2) & " Mana"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Skill" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Skill2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Skill3" Then lblThree.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 2) & " to All Skills"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Dmg" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Dmg2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Dmg3" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Dmg4" Then lblThree.Text = "Increases Damage by " & gintDataSpecialMod(CInt(lblNumber.Text), 2) & "%"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Def" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Def2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Def3" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Def4" Then lblThree.Text = "Increases Defense by " & gintDataSpecialMod(CInt(lblNumber.Text), 2) & "%"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Str" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Str2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Str3" Then lblThree.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 2) & " Strength"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Dex" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Dex2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Dex3" Then lblThree.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 2) & " Dexterity"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Vit" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Vit2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Vit3" Then lblThree.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 2) & " Vitality"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Wis" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Wis2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Wis3" Then lblThree.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 2) & " Wisdom"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Cha" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Cha2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Cha3" Then lblThree.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 2) & " Charisma"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Move" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Move2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Move3" Then lblThree.Text = "Increases Movement by " & gintDataSpecialMod(CInt(lblNumber.Text), 2)
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Fire" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Fire2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Fire3" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Fire4" Then lblThree.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 2) & " Fire Resistance"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Ice" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Ice2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Ice3" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Ice4" Then lblThree.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 2) & " Ice Resistance"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Lit" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Lit2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Lit3" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Lit4" Then lblThree.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 2) & " Lightning Resistance"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Pois" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Pois2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Pois3" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Pois4" Then lblThree.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 2) & " Poison Resistance"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Block" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Block2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Block3" Then lblThree.Text = "Increases Blocking by " & gintDataSpecialMod(CInt(lblNumber.Text), 2) & "%"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Exp" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Exp2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Exp3" Then lblThree.Text = "Increases Experience Gained by " & gintDataSpecialMod(CInt(lblNumber.Text), 2) & "%"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Abs" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Abs2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Abs3" Then lblThree.Text = "Absorbs " & gintDataSpecialMod(CInt(lblNumber.Text), 2) & " Damage"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Magic" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Magic2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 2) = "Magic3" Then lblThree.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 2) & "% Chance to Find Magic Items"
             ' Slot 3 goes to lblFour, using the same tag tests as slot 1.
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Life" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Life2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Life3" Then lblFour.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 3)) & " Life"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Mana" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Mana2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Mana3" Then lblFour.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 3)) & " Mana"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Skill" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Skill2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Skill3" Then lblFour.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 3)) & " to All Skills"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Dmg" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Dmg2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Dmg3" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Dmg4" Then lblFour.Text = "Increases Damage by " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 3)) & "%"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Def" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Def2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Def3" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Def4" Then lblFour.Text = "Increases Defense by " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 3)) & "%"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Str" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Str2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Str3" Then lblFour.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 3)) & " Strength"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Dex" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Dex2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Dex3" Then lblFour.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 3)) & " Dexterity"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Vit" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Vit2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Vit3" Then lblFour.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 3)) & " Vitality"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Wis" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Wis2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Wis3" Then lblFour.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 3)) & " Wisdom"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Cha" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Cha2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Cha3" Then lblFour.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 3)) & " Charisma"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Move" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Move2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Move3" Then lblFour.Text = "Increases Movement by " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 3))
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Fire" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Fire2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Fire3" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Fire4" Then lblFour.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 3)) & " Fire Resistance"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Ice" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Ice2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Ice3" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Ice4" Then lblFour.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 3)) & " Ice Resistance"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Lit" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Lit2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Lit3" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Lit4" Then lblFour.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 3)) & " Lightning Resistance"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Pois" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Pois2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Pois3" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Pois4" Then lblFour.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 3)) & " Poison Resistance"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Block" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Block2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Block3" Then lblFour.Text = "Increases Blocking by " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 3)) & "%"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Exp" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Exp2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Exp3" Then lblFour.Text = "Increases Experience Gained by " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 3)) & "%"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Abs" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Abs2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Abs3" Then lblFour.Text = "Absorbs " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 3)) & " Damage"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Magic" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Magic2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Magic3" Then lblFour.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 3)) & "% Chance to Find Magic Items"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Life" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Life2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Life3" Then lblFour.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 3) & " Life"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Mana" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Mana2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Mana3" Then lblFour.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 3) & " Mana"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Skill" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Skill2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Skill3" Then lblFour.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 3) & " to All Skills"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Dmg" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Dmg2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Dmg3" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Dmg4" Then lblFour.Text = "Increases Damage by " & gintDataSpecialMod(CInt(lblNumber.Text), 3) & "%"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Def" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Def2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Def3" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Def4" Then lblFour.Text = "Increases Defense by " & gintDataSpecialMod(CInt(lblNumber.Text), 3) & "%"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Str" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Str2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Str3" Then lblFour.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 3) & " Strength"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Dex" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Dex2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Dex3" Then lblFour.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 3) & " Dexterity"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Vit" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Vit2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Vit3" Then lblFour.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 3) & " Vitality"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Wis" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Wis2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Wis3" Then lblFour.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 3) & " Wisdom"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Cha" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Cha2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Cha3" Then lblFour.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 3) & " Charisma"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Move" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Move2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Move3" Then lblFour.Text = "Increases Movement by " & gintDataSpecialMod(CInt(lblNumber.Text), 3)
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Fire" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Fire2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Fire3" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Fire4" Then lblFour.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 3) & " Fire Resistance"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Ice" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Ice2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Ice3" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Ice4" Then lblFour.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 3) & " Ice Resistance"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Lit" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Lit2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Lit3" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Lit4" Then lblFour.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 3) & " Lightning Resistance"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Pois" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Pois2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Pois3" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Pois4" Then lblFour.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 3) & " Poison Resistance"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Block" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Block2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Block3" Then lblFour.Text = "Increases Blocking by " & gintDataSpecialMod(CInt(lblNumber.Text), 3) & "%"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Exp" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Exp2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Exp3" Then lblFour.Text = "Increases Experience Gained by " & gintDataSpecialMod(CInt(lblNumber.Text), 3) & "%"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Abs" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Abs2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Abs3" Then lblFour.Text = "Absorbs " & gintDataSpecialMod(CInt(lblNumber.Text), 3) & " Damage"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Magic" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Magic2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 3) = "Magic3" Then lblFour.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 3) & "% Chance to Find Magic Items"
             ' Slot 4 goes to lblFive, using the same tag tests as slot 1.
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Life" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Life2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Life3" Then lblFive.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 4)) & " Life"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Mana" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Mana2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Mana3" Then lblFive.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 4)) & " Mana"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Skill" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Skill2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Skill3" Then lblFive.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 4)) & " to All Skills"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Dmg" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Dmg2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Dmg3" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Dmg4" Then lblFive.Text = "Increases Damage by " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 4)) & "%"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Def" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Def2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Def3" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Def4" Then lblFive.Text = "Increases Defense by " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 4)) & "%"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Str" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Str2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Str3" Then lblFive.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 4)) & " Strength"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Dex" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Dex2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Dex3" Then lblFive.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 4)) & " Dexterity"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Vit" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Vit2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Vit3" Then lblFive.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 4)) & " Vitality"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Wis" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Wis2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Wis3" Then lblFive.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 4)) & " Wisdom"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Cha" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Cha2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Cha3" Then lblFive.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 4)) & " Charisma"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Move" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Move2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Move3" Then lblFive.Text = "Increases Movement by " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 4))
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Fire" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Fire2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Fire3" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Fire4" Then lblFive.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 4)) & " Fire Resistance"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Ice" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Ice2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Ice3" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Ice4" Then lblFive.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 4)) & " Ice Resistance"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Lit" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Lit2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Lit3" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Lit4" Then lblFive.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 4)) & " Lightning Resistance"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Pois" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Pois2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Pois3" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Pois4" Then lblFive.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 4)) & " Poison Resistance"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Block" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Block2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Block3" Then lblFive.Text = "Increases Blocking by " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 4)) & "%"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Exp" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Exp2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Exp3" Then lblFive.Text = "Increases Experience Gained by " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 4)) & "%"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Abs" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Abs2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Abs3" Then lblFive.Text = "Absorbs " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 4)) & " Damage"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Magic" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Magic2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Magic3" Then lblFive.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 4)) & "% Chance to Find Magic Items"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Life" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Life2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Life3" Then lblFive.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 4) & " Life"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Mana" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Mana2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Mana3" Then lblFive.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 4) & " Mana"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Skill" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Skill2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Skill3" Then lblFive.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 4) & " to All Skills"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Dmg" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Dmg2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Dmg3" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Dmg4" Then lblFive.Text = "Increases Damage by " & gintDataSpecialMod(CInt(lblNumber.Text), 4) & "%"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Def" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Def2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Def3" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Def4" Then lblFive.Text = "Increases Defense by " & gintDataSpecialMod(CInt(lblNumber.Text), 4) & "%"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Str" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Str2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Str3" Then lblFive.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 4) & " Strength"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Dex" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Dex2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Dex3" Then lblFive.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 4) & " Dexterity"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Vit" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Vit2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Vit3" Then lblFive.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 4) & " Vitality"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Wis" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Wis2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Wis3" Then lblFive.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 4) & " Wisdom"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Cha" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Cha2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Cha3" Then lblFive.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 4) & " Charisma"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Move" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Move2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Move3" Then lblFive.Text = "Increases Movement by " & gintDataSpecialMod(CInt(lblNumber.Text), 4)
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Fire" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Fire2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Fire3" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Fire4" Then lblFive.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 4) & " Fire Resistance"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Ice" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Ice2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Ice3" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Ice4" Then lblFive.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 4) & " Ice Resistance"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Lit" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Lit2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Lit3" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Lit4" Then lblFive.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 4) & " Lightning Resistance"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Pois" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Pois2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Pois3" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Pois4" Then lblFive.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 4) & " Poison Resistance"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Block" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Block2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Block3" Then lblFive.Text = "Increases Blocking by " & gintDataSpecialMod(CInt(lblNumber.Text), 4) & "%"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Exp" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Exp2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Exp3" Then lblFive.Text = "Increases Experience Gained by " & gintDataSpecialMod(CInt(lblNumber.Text), 4) & "%"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Abs" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Abs2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Abs3" Then lblFive.Text = "Absorbs " & gintDataSpecialMod(CInt(lblNumber.Text), 4) & " Damage"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Magic" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Magic2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 4) = "Magic3" Then lblFive.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 4) & "% Chance to Find Magic Items"
             ' Slot 5 goes to lblSix. This page shows no modifier beyond index 5.
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Life" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Life2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Life3" Then lblSix.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 5)) & " Life"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Mana" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Mana2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Mana3" Then lblSix.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 5)) & " Mana"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Skill" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Skill2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Skill3" Then lblSix.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 5)) & " to All Skills"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Dmg" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Dmg2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Dmg3" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Dmg4" Then lblSix.Text = "Increases Damage by " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 5)) & "%"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Def" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Def2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Def3" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Def4" Then lblSix.Text = "Increases Defense by " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 5)) & "%"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Str" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Str2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Str3" Then lblSix.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 5)) & " Strength"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Dex" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Dex2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Dex3" Then lblSix.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 5)) & " Dexterity"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Vit" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Vit2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Vit3" Then lblSix.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 5)) & " Vitality"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Wis" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Wis2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Wis3" Then lblSix.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 5)) & " Wisdom"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Cha" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Cha2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Cha3" Then lblSix.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 5)) & " Charisma"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Move" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Move2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Move3" Then lblSix.Text = "Increases Movement by " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 5))
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Fire" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Fire2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Fire3" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Fire4" Then lblSix.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 5)) & " Fire Resistance"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Ice" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Ice2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Ice3" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Ice4" Then lblSix.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 5)) & " Ice Resistance"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Lit" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Lit2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Lit3" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Lit4" Then lblSix.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 5)) & " Lightning Resistance"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Pois" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Pois2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Pois3" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Pois4" Then lblSix.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 5)) & " Poison Resistance"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Block" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Block2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Block3" Then lblSix.Text = "Increases Blocking by " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 5)) & "%"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Exp" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Exp2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Exp3" Then lblSix.Text = "Increases Experience Gained by " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 5)) & "%"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Abs" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Abs2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Abs3" Then lblSix.Text = "Absorbs " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 5)) & " Damage"
-            If gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Magic" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Magic2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Magic3" Then lblSix.Text = "Adds " & CStr(gintDataSpecialMod(CInt(lblNumber.Text), 5)) & "% Chance to Find Magic Items"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Life" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Life2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Life3" Then lblSix.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 5) & " Life"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Mana" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Mana2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Mana3" Then lblSix.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 5) & " Mana"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Skill" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Skill2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Skill3" Then lblSix.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 5) & " to All Skills"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Dmg" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Dmg2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Dmg3" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Dmg4" Then lblSix.Text = "Increases Damage by " & gintDataSpecialMod(CInt(lblNumber.Text), 5) & "%"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Def" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Def2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Def3" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Def4" Then lblSix.Text = "Increases Defense by " & gintDataSpecialMod(CInt(lblNumber.Text), 5) & "%"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Str" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Str2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Str3" Then lblSix.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 5) & " Strength"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Dex" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Dex2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Dex3" Then lblSix.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 5) & " Dexterity"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Vit" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Vit2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Vit3" Then lblSix.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 5) & " Vitality"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Wis" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Wis2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Wis3" Then lblSix.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 5) & " Wisdom"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Cha" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Cha2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Cha3" Then lblSix.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 5) & " Charisma"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Move" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Move2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Move3" Then lblSix.Text = "Increases Movement by " & gintDataSpecialMod(CInt(lblNumber.Text), 5)
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Fire" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Fire2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Fire3" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Fire4" Then lblSix.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 5) & " Fire Resistance"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Ice" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Ice2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Ice3" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Ice4" Then lblSix.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 5) & " Ice Resistance"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Lit" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Lit2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Lit3" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Lit4" Then lblSix.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 5) & " Lightning Resistance"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Pois" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Pois2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Pois3" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Pois4" Then lblSix.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 5) & " Poison Resistance"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Block" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Block2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Block3" Then lblSix.Text = "Increases Blocking by " & gintDataSpecialMod(CInt(lblNumber.Text), 5) & "%"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Exp" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Exp2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Exp3" Then lblSix.Text = "Increases Experience Gained by " & gintDataSpecialMod(CInt(lblNumber.Text), 5) & "%"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Abs" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Abs2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Abs3" Then lblSix.Text = "Absorbs " & gintDataSpecialMod(CInt(lblNumber.Text), 5) & " Damage"
+            If gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Magic" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Magic2" Or gstrDataSpecialModT(CInt(lblNumber.Text), 5) = "Magic3" Then lblSix.Text = "Adds " & gintDataSpecialMod(CInt(lblNumber.Text), 5) & "% Chance to Find Magic Items"
         End If
         ' Magic properties have 63 entries and wrap between 1 and 63.
         If radMagic.Checked = True Then
@@ -273,10 +273,10 @@ Partial Public Class frmInfopedia
                 lblNumber.Text = "1"
             End If
             lblName.Text = gstrDataMagicName(CInt(lblNumber.Text))
-            lblOne.Text = "Property: " & CStr(gstrDataMagicStat(CInt(lblNumber.Text)))
-            lblTwo.Text = "Minimum Value: " & CStr(gintDataMagicMin(CInt(lblNumber.Text)))
-            lblThree.Text = "Maximum Value: " & CStr(gintDataMagicMax(CInt(lblNumber.Text)))
-            lblFour.Text = "Level: " & CStr(gintDataMagicLevel(CInt(lblNumber.Text)))
+            lblOne.Text = "Property: " & gstrDataMagicStat(CInt(lblNumber.Text))
+            lblTwo.Text = "Minimum Value: " & gintDataMagicMin(CInt(lblNumber.Text))
+            lblThree.Text = "Maximum Value: " & gintDataMagicMax(CInt(lblNumber.Text))
+            lblFour.Text = "Level: " & gintDataMagicLevel(CInt(lblNumber.Text))
             lblFive.Text = " "
             lblSix.Text = " "
             lblSeven.Text = " "
@@ -294,15 +294,15 @@ Partial Public Class frmInfopedia
             End If
             lblName.Text = gstrDataSkillName(CInt(lblNumber.Text))
             lblOne.Text = "Damage Type: " & gstrDataSkillDmgType(CInt(lblNumber.Text))
-            lblTwo.Text = "Damage: " & CStr(gintDataSkillDmg(CInt(lblNumber.Text)))
-            lblThree.Text = "Damage Per Skill Level: " & CStr(gintDataSkillDmgLvl(CInt(lblNumber.Text)))
+            lblTwo.Text = "Damage: " & gintDataSkillDmg(CInt(lblNumber.Text))
+            lblThree.Text = "Damage Per Skill Level: " & gintDataSkillDmgLvl(CInt(lblNumber.Text))
             ' The base cost and the cost per level share one line. For example, a base of 5 and 2
             ' per level shows "Mana Cost: 5, +2 per Skill Level".
-            lblFour.Text = "Mana Cost: " & CStr(gintDataSkillMana(CInt(lblNumber.Text))) & ", +" & CStr(gintDataSkillManaLvl(CInt(lblNumber.Text))) & " per Skill Level"
-            lblFive.Text = "Required Wisdom: " & CStr(gintDataSkillReqWis(CInt(lblNumber.Text)))
+            lblFour.Text = "Mana Cost: " & gintDataSkillMana(CInt(lblNumber.Text)) & ", +" & gintDataSkillManaLvl(CInt(lblNumber.Text)) & " per Skill Level"
+            lblFive.Text = "Required Wisdom: " & gintDataSkillReqWis(CInt(lblNumber.Text))
             lblSix.Text = "Skill Prerequisite: " & gstrDataSkillReqSkill(CInt(lblNumber.Text))
-            lblSeven.Text = "Range: " & CStr(gintDataSkillRange(CInt(lblNumber.Text)))
-            lblEight.Text = "Radius: " & CStr(gintDataSkillRadius(CInt(lblNumber.Text)))
+            lblSeven.Text = "Range: " & gintDataSkillRange(CInt(lblNumber.Text))
+            lblEight.Text = "Radius: " & gintDataSkillRadius(CInt(lblNumber.Text))
         End If
         ' Monsters are the only category with a picture per entry, taken from the Monsters image
         ' list. Monster numbers do not follow image order, so this table maps each entry number
@@ -394,19 +394,19 @@ Partial Public Class frmInfopedia
             lblName.Text = gstrDataMonsterName(CInt(lblNumber.Text))
             ' Two values share one line, separated by fixed spaces. For example, life 40 and dex
             ' 12 show "Life: 40      Dex: 12".
-            lblOne.Text = "Life: " & CStr(gintDataMonsterLife(CInt(lblNumber.Text))) & "      Dex: " & CStr(gintDataMonsterDex(CInt(lblNumber.Text)))
-            lblTwo.Text = "Experience Given: " & CStr(gintDataMonsterExp(CInt(lblNumber.Text)))
+            lblOne.Text = "Life: " & gintDataMonsterLife(CInt(lblNumber.Text)) & "      Dex: " & gintDataMonsterDex(CInt(lblNumber.Text))
+            lblTwo.Text = "Experience Given: " & gintDataMonsterExp(CInt(lblNumber.Text))
             ' Damage is shown as a minimum to maximum range. For example, 3 and 7 show "Damage:
             ' 3-7".
-            lblThree.Text = "Damage: " & CStr(gintDataMonsterMinDmg(CInt(lblNumber.Text))) & "-" & CStr(gintDataMonsterMaxDmg(CInt(lblNumber.Text)))
-            lblFour.Text = "Defense: " & CStr(gintDataMonsterDef(CInt(lblNumber.Text))) & "      Block %: " & CStr(gintDataMonsterBlock(CInt(lblNumber.Text)))
-            lblFive.Text = "Moves: " & CStr(gintDataMonsterMoves(CInt(lblNumber.Text))) & "      Range: " & CStr(gintDataMonsterRange(CInt(lblNumber.Text)))
+            lblThree.Text = "Damage: " & gintDataMonsterMinDmg(CInt(lblNumber.Text)) & "-" & gintDataMonsterMaxDmg(CInt(lblNumber.Text))
+            lblFour.Text = "Defense: " & gintDataMonsterDef(CInt(lblNumber.Text)) & "      Block %: " & gintDataMonsterBlock(CInt(lblNumber.Text))
+            lblFive.Text = "Moves: " & gintDataMonsterMoves(CInt(lblNumber.Text)) & "      Range: " & gintDataMonsterRange(CInt(lblNumber.Text))
             ' The five resistances are joined with slashes in a fixed order: damage absorb, fire,
             ' ice, lightning, poison. This order matches the label text, so reordering the values
             ' requires changing the label to match.
-            lblSix.Text = "Dmg/Fire/Ice/Lit/Pois Resists: " & CStr(gintDataMonsterAbs(CInt(lblNumber.Text))) & "/" & CStr(gintDataMonsterFire(CInt(lblNumber.Text))) & "/" & CStr(gintDataMonsterIce(CInt(lblNumber.Text))) & "/" & CStr(gintDataMonsterLit(CInt(lblNumber.Text))) & "/" & CStr(gintDataMonsterPois(CInt(lblNumber.Text)))
+            lblSix.Text = "Dmg/Fire/Ice/Lit/Pois Resists: " & gintDataMonsterAbs(CInt(lblNumber.Text)) & "/" & gintDataMonsterFire(CInt(lblNumber.Text)) & "/" & gintDataMonsterIce(CInt(lblNumber.Text)) & "/" & gintDataMonsterLit(CInt(lblNumber.Text)) & "/" & gintDataMonsterPois(CInt(lblNumber.Text))
             lblSeven.Text = "Skill: " & gstrDataMonsterSkill(CInt(lblNumber.Text))
-            lblEight.Text = "Level: " & CStr(gintDataMonsterLevel(CInt(lblNumber.Text)))
+            lblEight.Text = "Level: " & gintDataMonsterLevel(CInt(lblNumber.Text))
         End If
 
     End Sub

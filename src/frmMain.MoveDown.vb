@@ -96,7 +96,7 @@ Partial Public Class frmMain
 
                     ' Checks for friendly attack.
                         If gintMonsterHostile(n) = 1 Then
-                    MessageBox.Show(CStr(gstrMonsterName(n)) & ": " & "Traitor!", "You've attacked a Friendly!", MessageBoxButtons.OK)
+                    MessageBox.Show(gstrMonsterName(n) & ": " & "Traitor!", "You've attacked a Friendly!", MessageBoxButtons.OK)
                             ' Hitting one friendly turns every friendly hostile. The want must be
                             ' cleared before the hostility flips, because the second test would
                             ' fail once the value is 3.
@@ -150,7 +150,7 @@ Partial Public Class frmMain
                     If i < gintMonsterBlock(n) Then
                     Messages()
                     lblM1.BackColor = Color.Silver
-                    lblM1.Text = CStr(gstrMonsterName(n)) & " " & "blocked your attack."
+                    lblM1.Text = gstrMonsterName(n) & " " & "blocked your attack."
                     Else
 
                     ' Determine evades
@@ -161,7 +161,7 @@ Partial Public Class frmMain
                     If y > x Then
                     Messages()
                     lblM1.BackColor = Color.Silver
-                    lblM1.Text = CStr(gstrMonsterName(n)) & " " & "avoided your attack."
+                    lblM1.Text = gstrMonsterName(n) & " " & "avoided your attack."
                     Else
 
                     ' Inflicts physical damage
@@ -243,7 +243,7 @@ Partial Public Class frmMain
                     ' Lot's of violent output text.
                     Messages()
                     lblM1.BackColor = Color.LightPink
-                    lblM1.Text = CStr(gstrMonsterName(n)) & " has been slain."
+                    lblM1.Text = gstrMonsterName(n) & " has been slain."
                     btnAttack.Text = "Attack"
                     btnSkill.Enabled = True
                     mnuGameSkill.Enabled = True
@@ -413,7 +413,7 @@ Partial Public Class frmMain
                 ' hostile, as a weapon hit does.
                 If gstrDataSkillMagic(intCycleSkill) <> "Heal" Then
                     If gstrDataSkillName(intCycleSkill) <> "Teleport" Then
-                    MessageBox.Show(CStr(gstrMonsterName(n)) & ": " & "Traitor!", "You've attacked a Friendly!", MessageBoxButtons.OK)
+                    MessageBox.Show(gstrMonsterName(n) & ": " & "Traitor!", "You've attacked a Friendly!", MessageBoxButtons.OK)
                     For c = 1 To 50
                         If gintMonsterHostile(c) = 1 Then
                             gstrMonsterWant(c) = ""
@@ -492,7 +492,7 @@ Partial Public Class frmMain
                     ' Message.
                             Messages()
                     lblM1.BackColor = Color.PaleGoldenrod
-                    lblM1.Text = "Your " & CStr(gstrDataSkillName(intCycleSkill)) & " inflicted " & j & " damage on " & gstrMonsterName(n) & "."
+                    lblM1.Text = "Your " & gstrDataSkillName(intCycleSkill) & " inflicted " & j & " damage on " & gstrMonsterName(n) & "."
 
 
                     ' Area affect splash damage.
@@ -539,7 +539,7 @@ Partial Public Class frmMain
                                     ' Message.
                                             Messages()
                                                         lblM1.BackColor = Color.PaleGoldenrod
-                                                        lblM1.Text = "Your " & CStr(gstrDataSkillName(intCycleSkill)) & " inflicted " & j & " splash damage on " & gstrMonsterName(i) & "."
+                                                        lblM1.Text = "Your " & gstrDataSkillName(intCycleSkill) & " inflicted " & j & " splash damage on " & gstrMonsterName(i) & "."
                                             End If
                                         End If
                                     End If
@@ -577,13 +577,13 @@ Partial Public Class frmMain
                             Messages()
                             lblM1.BackColor = Color.PaleGoldenrod
                         If gstrDataSkillMagic(intCycleSkill) = "Stun" Then
-                        lblM1.Text = CStr(gstrMonsterName(n)) & " has been stunned."
+                        lblM1.Text = gstrMonsterName(n) & " has been stunned."
                         End If
                         If gstrDataSkillMagic(intCycleSkill) = "Mute" Then
-                            lblM1.Text = CStr(gstrMonsterName(n)) & " has become mute."
+                            lblM1.Text = gstrMonsterName(n) & " has become mute."
                         End If
                         If gstrDataSkillMagic(intCycleSkill) = "Charm" Then
-                            lblM1.Text = CStr(gstrMonsterName(n)) & " has been charmed."
+                            lblM1.Text = gstrMonsterName(n) & " has been charmed."
                         End If
                     End If
 
@@ -606,10 +606,10 @@ Partial Public Class frmMain
                             Messages()
                             lblM1.BackColor = Color.PaleGoldenrod
                     If gstrDataSkillMagic(intCycleSkill) = "Slow" Then
-                        lblM1.Text = CStr(gstrMonsterName(n)) & " has been slowed."
+                        lblM1.Text = gstrMonsterName(n) & " has been slowed."
                     End If
                     If gstrDataSkillMagic(intCycleSkill) = "Haste" Then
-                        lblM1.Text = CStr(gstrMonsterName(n)) & " has become hastened."
+                        lblM1.Text = gstrMonsterName(n) & " has become hastened."
                     End If
                     End If
 
@@ -620,7 +620,7 @@ Partial Public Class frmMain
                     gintMonsterStatusNum(n, 6) = 3
                             Messages()
                             lblM1.BackColor = Color.PaleGoldenrod
-                    lblM1.Text = CStr(gstrMonsterName(n)) & " has been crippled."
+                    lblM1.Text = gstrMonsterName(n) & " has been crippled."
                     End If
 
                     ' Drains mana
@@ -725,7 +725,7 @@ Partial Public Class frmMain
                         ' Lot's of violent output text.
                         Messages()
                              lblM1.BackColor = Color.LightPink
-                             lblM1.Text = CStr(gstrMonsterName(n)) & " has been slain."
+                             lblM1.Text = gstrMonsterName(n) & " has been slain."
                     btnSkill.Text = "Skill"
                     btnAttack.Enabled = True
                     mnuGameAttack.Enabled = True

@@ -13,8 +13,8 @@ Partial Public Class frmMain
 		Dim c As Integer
 		Dim d As Integer
 		Dim AttackHit As Integer
-		Dim MonsterAttack As Integer
-		Dim ToHitChance As Integer
+		Dim PlayerAttack As Integer
+		Dim BlockRoll As Integer
 		Dim MonsterRoll As Integer
 		Dim PlayerRoll As Integer
 		Dim n As Integer
@@ -103,20 +103,20 @@ Partial Public Class frmMain
 							If gintStatus(6) > 0 Then PlayerRoll = PlayerRoll * ((100 - gintStatusNum(6)) / 100)
 							PlayerRoll = PlayerRoll - gintMonsterAbs(a)
 							If PlayerRoll < 0 Then PlayerRoll = 0
-							ToHitChance = Int(Rnd() * 100)
+							BlockRoll = Int(Rnd() * 100)
 
-							' ToHitChance is 0 to 99, so a block value of 25 blocks 25% of
+							' BlockRoll is 0 to 99, so a block value of 25 blocks 25% of
 							' attacks.
-							If ToHitChance < gintMonsterBlock(a) Then
+							If BlockRoll < gintMonsterBlock(a) Then
 								Messages()
 								lblM1.BackColor = Color.Silver
 								lblM1.Text = gstrMonsterName(a) & " blocked your attack."
 							Else
 								' On a tie the attack lands; only a strictly higher monster roll
 								' avoids it.
-								MonsterAttack = Int(Rnd() * (gintDex + gintCLevel))
+								PlayerAttack = Int(Rnd() * (gintDex + gintCLevel))
 								MonsterRoll = Int(Rnd() * (gintMonsterDex(a) + gintMonsterDef(a)))
-								If MonsterRoll > MonsterAttack Then
+								If MonsterRoll > PlayerAttack Then
 									Messages()
 									lblM1.BackColor = Color.Silver
 									lblM1.Text = gstrMonsterName(a) & " avoided your attack."

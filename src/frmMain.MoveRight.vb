@@ -47,8 +47,8 @@ Partial Public Class frmMain
                 ' X. Units are gathered into the map array before being placed on it.
                 gintX = gintX + 1
                 LoadMap()
-                lblX.Text = CStr(gintX) & "X"
-                lblY.Text = CStr(gintY) & "Y"
+                lblX.Text = gintX & "X"
+                lblY.Text = gintY & "Y"
                 gintMoves = gintMoves - 1
                 If gintMoves = 0 Then lblMoves.ForeColor = System.Drawing.Color.Red
                 'reveal floor and regen
@@ -67,7 +67,7 @@ Partial Public Class frmMain
 		Dim boolFlag As Integer
 		Dim intMonsterDex As Integer
 		Dim intPlayerDex As Integer
-		Dim intMaxDmg As Integer
+		Dim intAttackDmg As Integer
 		Dim intDmg As Integer
 		Dim x2 As Integer
 		Dim chance As Integer
@@ -109,15 +109,15 @@ Partial Public Class frmMain
                             If gintMonsterHostile(x1) = 2 Then gintMonsterHostile(x1) = 3
 
                             'find damage
-                            intMaxDmg = Int(Rnd() * (gintMaxDmg - gintMinDmg + 1) + gintMinDmg)
+                            intAttackDmg = Int(Rnd() * (gintMaxDmg - gintMinDmg + 1) + gintMinDmg)
                             ' Status 6 cuts damage by gintStatusNum(6) percent. With Option Strict
                             ' Off the Double result is rounded to nearest on assignment, not
                             ' truncated: 7 at 30% gives 4.9, stored as 5.
-                            If gintStatus(6) > 0 Then intMaxDmg = intMaxDmg * ((100 - gintStatusNum(6)) / 100)
+                            If gintStatus(6) > 0 Then intAttackDmg = intAttackDmg * ((100 - gintStatusNum(6)) / 100)
                             ' Absorption is subtracted after the status cut, and the floor of 0
                             ' lets a hit land for no damage.
-                            intMaxDmg = intMaxDmg - gintMonsterAbs(x1)
-                            If intMaxDmg < 0 Then intMaxDmg = 0
+                            intAttackDmg = intAttackDmg - gintMonsterAbs(x1)
+                            If intAttackDmg < 0 Then intAttackDmg = 0
 
                             'find blocked attack chance
                             chance = Int(Rnd() * 100)
@@ -142,10 +142,10 @@ Partial Public Class frmMain
                                 Else
 
                                     'attack monster life
-                                    gintMonsterLife(x1) = gintMonsterLife(x1) - intMaxDmg
+                                    gintMonsterLife(x1) = gintMonsterLife(x1) - intAttackDmg
                                     Messages()
                                     lblM1.BackColor = System.Drawing.Color.PaleGoldenrod
-                                    lblM1.Text = "You inflicted " & CStr(intMaxDmg) & " damage on " & gstrMonsterName(x1) & "."
+                                    lblM1.Text = "You inflicted " & intAttackDmg & " damage on " & gstrMonsterName(x1) & "."
                                     'cursed blade effect
                                     If gstrRace = "Vampire" Then
                                         If gstrMonsterName(x1) <> "Bone Warrior" And gstrMonsterName(x1) <> "Death Reaper" And gstrMonsterName(x1) <> "Ghast" And gstrMonsterName(x1) <> "Ghoul" And gstrMonsterName(x1) <> "Iron Golem" And gstrMonsterName(x1) <> "Mutant Corpse" And gstrMonsterName(x1) <> "Rock Golem" And gstrMonsterName(x1) <> "Shade" And gstrMonsterName(x1) <> "Shadow Dancer" And gstrMonsterName(x1) <> "Skeleton" And gstrMonsterName(x1) <> "Skeletal Archer" And gstrMonsterName(x1) <> "Soul Sucker" And gstrMonsterName(x1) <> "Tormented Soul" And gstrMonsterName(x1) <> "Vampire" And gstrMonsterName(x1) <> "Vampire Mage" And gstrMonsterName(x1) <> "Vampiress" And gstrMonsterName(x1) <> "Wraith" And gstrMonsterName(x1) <> "Zombie" Then
@@ -153,7 +153,7 @@ Partial Public Class frmMain
                                             ' damage heals 0. It uses damage after absorption and
                                             ' is capped at gintMaxLife. The names listed above
                                             ' give no life.
-                                            gintLife = gintLife + Int(intMaxDmg / 4)
+                                            gintLife = gintLife + Int(intAttackDmg / 4)
                                             If gintLife > gintMaxLife Then gintLife = gintMaxLife
                                         End If
                                     End If 'cursed blade effect
@@ -368,7 +368,7 @@ Partial Public Class frmMain
                                 gintMonsterLife(x1) = gintMonsterLife(x1) - intDmg
                                 Messages()
                                 lblM1.BackColor = System.Drawing.Color.PaleGoldenrod
-                                lblM1.Text = "Your " & gstrDataSkillName(intCycleSkill) & " inflicted " & CStr(intDmg) & " damage on " & gstrMonsterName(x1) & "."
+                                lblM1.Text = "Your " & gstrDataSkillName(intCycleSkill) & " inflicted " & intDmg & " damage on " & gstrMonsterName(x1) & "."
 
                                 'splash damage
                                 If gintDataSkillRadius(intCycleSkill) = 1 Then
@@ -386,7 +386,7 @@ Partial Public Class frmMain
                                                     gintMonsterLife(y2) = gintMonsterLife(y2) - intDmg
                                                     Messages()
                                                     lblM1.BackColor = System.Drawing.Color.PaleGoldenrod
-                                                    lblM1.Text = "Your " & gstrDataSkillName(intCycleSkill) & " inflicted " & CStr(intDmg) & " splash damage on " & gstrMonsterName(y2) & "."
+                                                    lblM1.Text = "Your " & gstrDataSkillName(intCycleSkill) & " inflicted " & intDmg & " splash damage on " & gstrMonsterName(y2) & "."
                                                 End If
                                             Next y2
                                         Next y
@@ -446,7 +446,7 @@ Partial Public Class frmMain
                                 If gintMana > gintMaxMana Then gintMana = gintMaxMana
                                 Messages()
                                 lblM1.BackColor = System.Drawing.Color.PaleGoldenrod
-                                lblM1.Text = "You have drained " & CStr(gintDataSkillMagicNum(intCycleSkill) + gintDataSkillMagicNumLvl(intCycleSkill) * gintSkill(intCycleSkill)) & " mana from " & gstrMonsterName(x1) & "."
+                                lblM1.Text = "You have drained " & (gintDataSkillMagicNum(intCycleSkill) + gintDataSkillMagicNumLvl(intCycleSkill) * gintSkill(intCycleSkill)) & " mana from " & gstrMonsterName(x1) & "."
                             End If
 
                             'heal monster
@@ -463,7 +463,7 @@ Partial Public Class frmMain
                                 If gintMonsterLife(x1) > gintDataMonsterLife(location) * gintDifficulty Then gintMonsterLife(x1) = gintDataMonsterLife(location) * gintDifficulty
                                 Messages()
                                 lblM1.BackColor = System.Drawing.Color.LightGreen
-                                lblM1.Text = "You have restored " & CStr(gintDataSkillMagicNum(intCycleSkill) + gintDataSkillMagicNumLvl(intCycleSkill) * gintSkill(intCycleSkill)) & " life to " & gstrMonsterName(x1) & "."
+                                lblM1.Text = "You have restored " & (gintDataSkillMagicNum(intCycleSkill) + gintDataSkillMagicNumLvl(intCycleSkill) * gintSkill(intCycleSkill)) & " life to " & gstrMonsterName(x1) & "."
                             End If
 
                             If gstrDataSkillName(intCycleSkill) = "Teleport" Then
