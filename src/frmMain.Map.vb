@@ -1,6 +1,5 @@
 Option Strict Off
 Option Explicit On 
-Imports VB = Microsoft.VisualBasic
 Partial Public Class frmMain
 	Inherits System.Windows.Forms.Form
 	
@@ -35,7 +34,7 @@ Partial Public Class frmMain
 		' patterns. Offsets reach at most +9, so the highest index written is 99.
 		For a = 0 To 90 Step 10
 			For b = 0 To 90 Step 10
-				c = VB.Int(Rnd() * 10) + 1
+				c = Int(Rnd() * 10) + 1
 				If c = 1 Then
 					gintLevel(b, a) = 0 + FloorPic
 					gintLevel(b + 1, a) = 0 + FloorPic
@@ -128,11 +127,11 @@ Partial Public Class frmMain
 					gintLevel(b + 7, a + 6) = 0 + FloorPic
 				End If
 				If c = 5 Then
-					j = VB.Int(Rnd() * 20) + 1
+					j = Int(Rnd() * 20) + 1
 					For i = 1 To j
 						' Up to 20 walls go at random cells inside the block. Offsets are 0..9,
 						' and repeats are allowed.
-						gintLevel(VB.Int(Rnd() * 10) + b, VB.Int(Rnd() * 10) + a) = 0 + FloorPic
+						gintLevel(Int(Rnd() * 10) + b, Int(Rnd() * 10) + a) = 0 + FloorPic
 					Next 
 				End If
 				If c = 6 Then
@@ -200,7 +199,7 @@ Partial Public Class frmMain
 		' change.
 		For a = 1 To 99
 			For b = 1 To 99
-				c = VB.Int(Rnd() * 100) + 1
+				c = Int(Rnd() * 100) + 1
 				If FloorPic = 0 Or FloorPic = 4 Then
 					' Each decoration has a 1 in 100 chance per floor cell.
 					If c = 4 And gintLevel(b, a) = 1 + FloorPic Then gintLevel(b, a) = 2 + FloorPic
@@ -221,16 +220,16 @@ Partial Public Class frmMain
 		' gives 2..98, so the spawn never lands on the border ring.
 		gintTX = gintX
 		gintTY = gintY
-		gintX = VB.Int(Rnd() * 97) + 2
-		gintY = VB.Int(Rnd() * 97) + 2
+		gintX = Int(Rnd() * 97) + 2
+		gintY = Int(Rnd() * 97) + 2
 		' This tile is forced to plain floor so the player never starts inside a wall. The stairs
 		' search below relies on it: at least one floor tile in 2..98 always exists, so the loop
 		' can end.
 		gintLevel(gintX, gintY) = 1 + FloorPic
 		
 		Do 
-			RoomX = VB.Int((Rnd() * 97) + 2)
-			RoomY = VB.Int((Rnd() * 97) + 2)
+			RoomX = Int((Rnd() * 97) + 2)
+			RoomY = Int((Rnd() * 97) + 2)
 		Loop Until gintLevel(RoomX, RoomY) = 1 + FloorPic
 		
 		' Tile 16 is the stairs. It is placed only below floor 20, so floor 20 has none.
