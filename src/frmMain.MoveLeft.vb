@@ -21,7 +21,7 @@ Partial Public Class frmMain
 		Dim SplashX As Integer
 		Dim SplashY As Integer
 		Dim f As Integer
-		Dim temp As Integer
+		Dim intDataMonster As Integer
 
 		Dim frmWin As New frmWin
 
@@ -430,10 +430,10 @@ Partial Public Class frmMain
 										gintMonsterLife(a) = gintMonsterLife(a) + (gintDataSkillMagicNum(intCycleSkill) + (gintDataSkillMagicNumLvl(intCycleSkill) * gintSkill(intCycleSkill)))
 										n = 1
 										Do
-											If gstrMonsterName(a) = gstrDataMonsterName(n) Then temp = n
+											If gstrMonsterName(a) = gstrDataMonsterName(n) Then intDataMonster = n
 											n = n + 1
 										Loop Until n > 69
-										If gintMonsterLife(a) > gintDataMonsterLife(temp) * gintDifficulty Then gintMonsterLife(a) = gintDataMonsterLife(temp) * gintDifficulty
+										If gintMonsterLife(a) > gintDataMonsterLife(intDataMonster) * gintDifficulty Then gintMonsterLife(a) = gintDataMonsterLife(intDataMonster) * gintDifficulty
 										Messages()
 										lblM1.BackColor = Color.LightGreen
 										lblM1.Text = "You have restored " & gintDataSkillMagicNum(intCycleSkill) + (gintDataSkillMagicNumLvl(intCycleSkill) * gintSkill(intCycleSkill)) & " life to " & gstrMonsterName(a) & "."

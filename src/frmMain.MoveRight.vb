@@ -11,7 +11,7 @@ Partial Public Class frmMain
     Private Sub btnRight_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRight.Click
 		Dim x1 As Integer
 		Dim ctr As Integer
-        Dim location As Integer
+        Dim intDataMonster As Integer
 
         ' This form is created on every click but shown only when the Dread Lord dies.
         Dim frmWin As New frmWin
@@ -453,14 +453,14 @@ Partial Public Class frmMain
                             If gstrDataSkillMagic(intCycleSkill) = "Heal" Then
                                 gintMonsterLife(x1) = gintMonsterLife(x1) + (gintDataSkillMagicNum(intCycleSkill) + gintDataSkillMagicNumLvl(intCycleSkill) * gintSkill(intCycleSkill))
                                 ' This looks up the monster's template by name among entries 1 to
-                                ' 69, and the last match wins. If none matches, location stays 0
+                                ' 69, and the last match wins. If none matches, intDataMonster stays 0
                                 ' and entry 0 sets the cap.
                                 For x2 = 1 To 69
-                                    If gstrMonsterName(x1) = gstrDataMonsterName(x2) Then location = x2
+                                    If gstrMonsterName(x1) = gstrDataMonsterName(x2) Then intDataMonster = x2
                                 Next x2
                                 ' Healing cannot exceed template life times difficulty: template
                                 ' life 40 at difficulty 2 caps at 80.
-                                If gintMonsterLife(x1) > gintDataMonsterLife(location) * gintDifficulty Then gintMonsterLife(x1) = gintDataMonsterLife(location) * gintDifficulty
+                                If gintMonsterLife(x1) > gintDataMonsterLife(intDataMonster) * gintDifficulty Then gintMonsterLife(x1) = gintDataMonsterLife(intDataMonster) * gintDifficulty
                                 Messages()
                                 lblM1.BackColor = System.Drawing.Color.LightGreen
                                 lblM1.Text = "You have restored " & (gintDataSkillMagicNum(intCycleSkill) + gintDataSkillMagicNumLvl(intCycleSkill) * gintSkill(intCycleSkill)) & " life to " & gstrMonsterName(x1) & "."

@@ -74,13 +74,12 @@ Public Class frmMiniMap
 
         'Player
         Dim brush10 As New System.Drawing.SolidBrush(Color.White)
-        ' Holds the exit's x cell; intToLevel holds its y.
-        Dim intToLevel2 As Integer 'Location of level entrance
-        Dim intToLevel As Integer 'Location of level entrance
+        Dim intToLevelX As Integer 'Location of level entrance
+        Dim intToLevelY As Integer 'Location of level entrance
 
         ' -1 means no exit was found, so no exit marker is drawn afterwards.
-        intToLevel = -1 'Sets level entrance to location unknown
-        intToLevel2 = -1 'Sets level entrance to location unknown
+        intToLevelY = -1 'Sets level entrance to location unknown
+        intToLevelX = -1 'Sets level entrance to location unknown
 
         ' Each cell is 2 by 2 pixels at twice its index, so cell 100 covers pixels 200 and 201,
         ' inside the 204 by 204 client area. Values not listed below draw nothing and show the
@@ -107,12 +106,12 @@ Public Class frmMiniMap
                 If gintLevel(x, y) = 15 Then e.Graphics.FillRectangle(brush6, x * 2, y * 2, 2, 2)
                 ' Later cells paint over parts of this 10 by 10 square. If several exits exist,
                 ' the last in scan order (largest y, then largest x) is remembered.
-                If gintLevel(x, y) = 16 Then e.Graphics.FillRectangle(brush8, x * 2, y * 2, 10, 10) : intToLevel = y : intToLevel2 = x  'Level Exit
+                If gintLevel(x, y) = 16 Then e.Graphics.FillRectangle(brush8, x * 2, y * 2, 10, 10) : intToLevelY = y : intToLevelX = x  'Level Exit
             Next x
         Next y
 
         'Draw level entrance
-        If intToLevel > -1 Then e.Graphics.FillRectangle(brush8, intToLevel2 * 2, intToLevel * 2, 5, 5)
+        If intToLevelY > -1 Then e.Graphics.FillRectangle(brush8, intToLevelX * 2, intToLevelY * 2, 5, 5)
         ' The player is drawn last, 5 pixels wide, so it stays visible over any cell.
         e.Graphics.FillRectangle(brush10, gintX * 2, gintY * 2, 5, 5)
 
