@@ -105,8 +105,7 @@ Partial Public Class frmMain
 
         Dim frmview As New frmview
 
-        ' Nothing gives 0 for an Integer. Only slots 1 to 20 are counted, matching the slots saved
-        ' below.
+        ' Only slots 1 to 20 are counted, matching the slots saved below.
         Dim intItemNumber As Integer
         For intCount = 1 To 20
             If gstrInventory(intCount) <> "" Then

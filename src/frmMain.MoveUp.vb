@@ -172,7 +172,7 @@ Partial Public Class frmMain
                                     ' X/Y are zeroed below, or the drop would land at (0,0). All
                                     ' four codes are in the walkable list of the move step, so a
                                     ' drop never blocks the tile.
-                                    Dim r As Integer = Int(Rnd() * 100)
+                                    Dim r As Integer = CInt(Int(Rnd() * 100))
                                     If r < 10 Then
                                         If gintFloor < 6 Then gintLevel(gintMonsterX(i), gintMonsterY(i)) = 2
                                         If gintFloor > 5 And gintFloor < 11 Then gintLevel(gintMonsterX(i), gintMonsterY(i)) = 6
@@ -501,7 +501,7 @@ Partial Public Class frmMain
                             mnuGameAttack.Enabled = True
                             ToolTip.SetToolTip(btnSkill, "Click to select a skill to use.")
                             ActionButton(0)
-                            Dim r As Integer = Int(Rnd() * 100)
+                            Dim r As Integer = CInt(Int(Rnd() * 100))
                             If r < 10 Then
                                 If gintFloor < 6 Then gintLevel(gintMonsterX(i), gintMonsterY(i)) = 2
                                 If gintFloor > 5 And gintFloor < 11 Then gintLevel(gintMonsterX(i), gintMonsterY(i)) = 6

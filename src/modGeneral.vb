@@ -63,8 +63,8 @@ Module modGeneral
     Public gintDataSkillRadius(32) As Integer
     Public gstrDataSkillRace(32) As String
     ''' <summary>
-    ''' Static monster templates share bound 69, while live monsters below share bound 50; the two
-    ''' sets have matching fields but separate indices.
+    ''' Static monster templates share bound 69, while the live monsters in frmMain share bound
+    ''' 50; the two sets have matching fields but separate indices.
     ''' </summary>
     Public gstrDataMonsterName(69) As String
     Public gstrDataMonsterRace(69) As String
